@@ -244,7 +244,7 @@ Public NotInheritable Class ThisAddIn
                     Dim dataLimit As String = decryptedKey.Split("#")(2)
                     ' Day count from today to the limit date. A limit 10 days ahead gives 10; a
                     ' limit 3 days ago gives -3.
-                    Dim totalDifference As Long = DateDiff(DateInterval.Day, Date.Today, dataLimit, FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
+                    Dim totalDifference As Long = DateDiff(DateInterval.Day, Date.Today, CDate(dataLimit), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1)
                     ' A negative value here also blocks the update check and template loading
                     ' below, because they require a value above -1.
                     globalLicenseDays = totalDifference

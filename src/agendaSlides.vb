@@ -94,7 +94,6 @@ Partial Public Class agendaSlides
     Private xmlDummy As XmlDocument
 
     Private valueDuration As Long
-    Private tempEnd As String
     ''' <summary>
     ''' All three fields are String and start as Nothing, not as an empty string, until they are
     ''' assigned.

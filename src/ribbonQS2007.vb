@@ -41,8 +41,6 @@ Partial Public Class ribbonQS2007
     Friend slideBrowser As slideBrowser
     Friend ie As SHDocVw.InternetExplorer
 
-    Private Declare Function BringWindowToTop Lib "user32" (ByVal hWnd As IntPtr) As Integer
-
     Public Sub New()
         ' The split replaces the array declared with five elements, so its length follows the
         ' number of ;-separated entries in arrowAngles.

@@ -334,11 +334,6 @@ Partial Public Class ribbonQS2007
 
 #Region "Harvey balls"
 
-    Private Structure replaceHarveyBallArguments
-        Dim whichOne As ShapeRange
-        Dim withOne As String
-    End Structure
-
     ''' <summary>
     ''' This steps the ball up one level, from harvey0 through harvey8. The tag must equal a
     ''' settings value exactly. A ball already at harvey8 matches no case and is left as it is.
