@@ -8,7 +8,7 @@ Public Class helpers
             Dim myAssemblyCodebase As String = Reflection.Assembly.GetExecutingAssembly().CodeBase
             Dim appPath As String
             appPath = myAssemblyCodebase.Substring(0, myAssemblyCodebase.LastIndexOf("/"))
-            appPath = appPath.Replace("file:///", "")
+            appPath = New Uri(appPath).LocalPath
             appPath = appPath.Replace("/", "\")
             Return appPath
         Catch ex As Exception

@@ -99,8 +99,10 @@ Namespace Microsoft.Office.Tools
     End Class
 
     Public Class Factory
+        ''' <summary>The add-in's task panes, which the host window docks.</summary>
+        Public ReadOnly TaskPanes As New CustomTaskPaneCollection
         Public Function CreateCustomTaskPaneCollection(ByVal host As Object, ByVal container As Object, ByVal primaryCookie As String, ByVal identifier As String, ByVal addIn As Object) As CustomTaskPaneCollection
-            Return New CustomTaskPaneCollection()
+            Return TaskPanes
         End Function
     End Class
 
