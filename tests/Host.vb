@@ -28,3 +28,33 @@ Public Module Host
         Return Session.Application.ActivePresentation
     End Function
 End Module
+
+''' <summary>Answers the next modal dialogs (message boxes and forms) the way a user would.</summary>
+Public Class DialogAnswer
+    Implements IDisposable
+    Private ReadOnly timer As New Timer With {.Interval = 200}
+    ''' <summary>The texts of the dialogs seen, in order.</summary>
+    Public ReadOnly Seen As New List(Of String)
+
+    ''' <summary>answer gets each modal form and may fill it in; its DialogResult then closes it.</summary>
+    Public Sub New(ByVal answer As Func(Of Form, DialogResult))
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If f.Modal AndAlso f.Visible Then
+                                           Dim message = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                           Seen.Add(f.Text & ": " & If(message?.GetValue(f), String.Join(" ", f.Controls.Cast(Of Control).Select(Function(c) c.Text))))
+                                           f.DialogResult = answer(f)
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Public Sub New(ByVal result As DialogResult)
+        Me.New(Function(f) result)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Dispose()
+    End Sub
+End Class
