@@ -13,6 +13,7 @@ Namespace PowerPointStandIn
         <STAThread()> _
         Public Sub Main()
             Application.EnableVisualStyles()
+            Dim vendorServers As List(Of StandInServer) = StandInServer.StartFromConfiguration()
             Dim session As HostSession = HostSession.Start(IO.Path.GetDirectoryName(GetType(Program).Assembly.Location))
             Using window As New HostWindow(session)
                 Application.Run(window)
