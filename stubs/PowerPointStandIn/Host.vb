@@ -13,6 +13,7 @@ Namespace PowerPointStandIn
         <STAThread()> _
         Public Sub Main()
             Application.EnableVisualStyles()
+            ' Not PowerPoint's part: the vendor servers' stand-ins, at the addresses the host's configuration gives.
             Dim vendorServers As List(Of StandInServer) = StandInServer.StartFromConfiguration()
             Dim session As HostSession = HostSession.Start(IO.Path.GetDirectoryName(GetType(Program).Assembly.Location))
             Using window As New HostWindow(session)
