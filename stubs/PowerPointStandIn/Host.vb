@@ -16,9 +16,24 @@ Namespace PowerPointStandIn
             ' Not PowerPoint's part: the vendor servers' stand-ins, at the addresses the host's configuration gives.
             Dim vendorServers As List(Of StandInServer) = StandInServer.StartFromConfiguration()
             Dim session As HostSession = HostSession.Start(IO.Path.GetDirectoryName(GetType(Program).Assembly.Location))
+            ApplyAddInSettings(session)
             Using window As New HostWindow(session)
                 Application.Run(window)
             End Using
+        End Sub
+
+        ''' <summary>
+        ''' Gives the add-in the settings of the host's configuration file (userSettings of
+        ''' FenneRix.My.MySettings). .NET layers them under the user's own; Mono doesn't, so the host
+        ''' sets them once the add-in has started, and the add-in saves them at shutdown.
+        ''' </summary>
+        Private Sub ApplyAddInSettings(ByVal session As HostSession)
+            Dim section As Configuration.ClientSettingsSection = TryCast(Configuration.ConfigurationManager.GetSection("userSettings/FenneRix.My.MySettings"), Configuration.ClientSettingsSection)
+            If section Is Nothing Then Return
+            Dim settings As Configuration.ApplicationSettingsBase = CType(session.AddIn.GetType().Assembly.GetType("FenneRix.My.MySettings").GetProperty("Default").GetValue(Nothing, Nothing), Configuration.ApplicationSettingsBase)
+            For Each element As Configuration.SettingElement In section.Settings
+                settings(element.Name) = element.Value.ValueXml.InnerText
+            Next
         End Sub
     End Module
 
