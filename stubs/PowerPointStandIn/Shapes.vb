@@ -82,6 +82,16 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return Values.Count
             End Get
         End Property
+
+        ''' <summary>The adjustments a new shape of that form starts with, as in PowerPoint (pentagon and chevron: the tip, 0.5).</summary>
+        Friend Shared Function Defaults(ByVal type As MsoAutoShapeType) As Single()
+            Select Case type
+                Case MsoAutoShapeType.msoShapePentagon, MsoAutoShapeType.msoShapeChevron
+                    Return {0.5F}
+                Case Else
+                    Return {}
+            End Select
+        End Function
     End Class
 
     Public Class PlaceholderFormat
@@ -197,7 +207,9 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Function
 
         Public Function AddShape(ByVal Type As MsoAutoShapeType, ByVal Left As Single, ByVal Top As Single, ByVal Width As Single, ByVal Height As Single) As Shape
-            Return AddShape(New Shape With {.AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height})
+            Dim shape As New Shape With {.AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height}
+            shape.Adjustments.Values.AddRange(Adjustments.Defaults(Type))
+            Return AddShape(shape)
         End Function
 
         Public Function AddTextbox(ByVal Orientation As Integer, ByVal Left As Single, ByVal Top As Single, ByVal Width As Single, ByVal Height As Single) As Shape

@@ -127,6 +127,8 @@ Namespace Microsoft.Office.Tools
             Set(ByVal value As Boolean)
                 If value = paneVisible Then Return
                 paneVisible = value
+                ' The pane's window is made when it first shows; that raises the control's Load.
+                If value AndAlso Not Control.Created Then Control.CreateControl()
                 RaiseEvent VisibleChanged(Me, EventArgs.Empty)
             End Set
         End Property
