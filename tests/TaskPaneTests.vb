@@ -115,6 +115,8 @@ Public Class TaskPaneTests
         arrows.nudNumber.Value = 3
         arrows.nudDistance.Value = 5
         arrows.nudFontSize.Value = 12
+        arrows.nudAngle.Value = 60
+        arrows.nudForm.Value = 1
         Dim before As Integer = slide.Shapes.Count
         Press(arrows.btnInsert)
         Assert.Equal(before + 3, slide.Shapes.Count)
@@ -125,11 +127,26 @@ Public Class TaskPaneTests
                                Assert.Equal(200.0F, a.Top)
                                Assert.Equal(80.0F, a.Height)
                                Assert.Equal(12.0F, a.TextFrame.TextRange.Font.Size)
+                               Assert.Equal(Math.Sqrt(3) / 2, a.Adjustments(1), 3)
                            End Sub)
         Assert.Equal(placed(0).Left + placed(0).Width + gap, placed(1).Left, 2)
         Assert.Equal(500.0F, placed(2).Left + placed(2).Width, 2)
+        Assert.Equal("msoShapePentagon msoShapeChevron msoShapeChevron", String.Join(" ", placed.Select(Function(a) a.AutoShapeType)))
         Host.Session.Click("processArrowsD")
         Assert.False(Pressed("processArrowsD"))
+    End Sub
+
+    <Fact>
+    Public Sub PaneClosedByItsOwnBoxUnpressesAndANewWindowGetsThePressedPanes()
+        NewSlide()
+        Host.Session.Click("duplicateShapes")
+        Dim first = Host.AddIn.ctpDuplicateShapes
+        NewSlide()
+        Assert.False(first.Visible)
+        Assert.NotSame(first, Host.AddIn.ctpDuplicateShapes)
+        Assert.True(Host.AddIn.ctpDuplicateShapes.Visible)
+        Host.AddIn.ctpDuplicateShapes.Visible = False
+        Assert.False(Pressed("duplicateShapes"))
     End Sub
 
     Private Class Tolerance
