@@ -77,4 +77,89 @@ Public Class GalleryTests
         Assert.Equal(Office.MsoShapeType.msoTextBox, slide.Shapes("source").Type)
         Assert.Equal("Quelle:", slide.Shapes("source").TextFrame.TextRange.Text)
     End Sub
+
+    Private Shared ReadOnly myObjects As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), FenneRix.My.Resources.myAlsaLinFolder, FenneRix.My.Resources.myObjectsFolder)
+
+    ''' <summary>A new presentation with one oval selected on its slide, the my-objects menu shown.</summary>
+    Private Shared Function SelectedOval() As PowerPoint.Slide
+        Dim slide As PowerPoint.Slide = NewPresentation().Slides(1)
+        slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeOval, 100, 100, 80, 40).Name = "myOval"
+        slide.Shapes.Range({slide.Shapes.Count}).Select()
+        s.Content("myFormsMenu")
+        Return slide
+    End Function
+
+    <Fact>
+    Public Sub SavedObjectInsertsAgainAndIsRenamedAndDeleted()
+        Dim slide As PowerPoint.Slide = SelectedOval()
+        Dim title As String = "Oval " & Guid.NewGuid().ToString("N")
+        Using New DialogAnswer(Function(f)
+                                   Dim d = CType(f, FenneRix.addObjectToMyObjects)
+                                   d.cboCategories.Focus()
+                                   d.cboCategories.Text = "Test shapes"
+                                   d.txtCaption.Focus()   ' leaving the box takes up a new category
+                                   d.txtCaption.Text = title
+                                   d.btnTakeUp.PerformClick()
+                                   Return DialogResult.OK
+                               End Function)
+            s.Click("saveMarkedObject")
+        End Using
+        Dim gallery As XElement = s.Content("myFormsMenu").Elements().Single(Function(e) e.@label = "Test shapes")
+        Dim index As Integer = CInt(s.Get(gallery.@id, "getItemCount")) - 1
+        Assert.Equal(title, Tip(gallery, index))
+        Dim entry As XElement = XDocument.Load(IO.Path.Combine(myObjects, "myObjects.xml")).Descendants().Single(Function(e) e.Value = title).Parent
+        Dim thumbNail As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), entry.Elements().Single(Function(e) e.Name.LocalName = "thumbNail").Value.Replace("\", "/"))
+        Assert.True(IO.File.Exists(thumbNail))
+        Dim slideId As String = entry.Elements().Single(Function(e) e.Name.LocalName = "slideNumber").Value
+        Dim count As Integer = slide.Shapes.Count
+        s.ClickItem(gallery.@id, index)
+        Assert.Equal(count + 1, slide.Shapes.Count)
+        Assert.Equal({"myOval"}, Selected())
+        Assert.Equal(Office.MsoAutoShapeType.msoShapeOval, slide.Shapes(count + 1).AutoShapeType)
+
+        ' The delete asks first: it is clicked after this answer returns, so that the question gets answered too.
+        Dim renamed As Boolean, stage As Integer
+        Using New DialogAnswer(Function(f)
+                                   If TypeOf f IsNot FenneRix.manageMyObjects Then Return DialogResult.Yes
+                                   If stage = 2 Then Return DialogResult.Cancel
+                                   If stage = 1 Then Return DialogResult.None
+                                   stage = 1
+                                   Dim m = CType(f, FenneRix.manageMyObjects)
+                                   m.lstCategories.SelectedItem = "Test shapes"
+                                   m.lstObjects.SelectedItem = title
+                                   m.txtTitle.Text = title & " renamed"
+                                   m.btnRename.PerformClick()
+                                   renamed = IO.File.ReadAllText(IO.Path.Combine(myObjects, "myObjects.xml")).Contains(title & " renamed")
+                                   m.BeginInvoke(Sub()
+                                                     m.btnDelete.PerformClick()
+                                                     stage = 2
+                                                 End Sub)
+                                   Return DialogResult.None
+                               End Function)
+            s.Click("showObjectsTaspPane")
+        End Using
+        Assert.True(renamed)
+        Assert.DoesNotContain(title, IO.File.ReadAllText(IO.Path.Combine(myObjects, "myObjects.xml")))
+        Assert.False(IO.File.Exists(thumbNail))
+        Assert.DoesNotContain("<slide id=""" & slideId & """", IO.File.ReadAllText(IO.Path.Combine(myObjects, "MyObjects.pptx")))
+    End Sub
+
+    <Fact>
+    Public Sub TakeUpNeedsCategoryAndTitle()
+        SelectedOval()
+        Dim enabled As New List(Of Boolean)
+        Using New DialogAnswer(Function(f)
+                                   Dim d = CType(f, FenneRix.addObjectToMyObjects)
+                                   For Each pair As String() In {({"Test shapes", ""}), ({"", "A title"}), ({"Test shapes", "  "}), ({"Test shapes", "A title"})}
+                                       d.cboCategories.Text = pair(0)
+                                       d.txtCaption.Text = pair(1)
+                                       enabled.Add(d.btnTakeUp.Enabled)
+                                   Next
+                                   d.cboCategories.Text = ""
+                                   Return DialogResult.Cancel
+                               End Function)
+            s.Click("saveMarkedObject")
+        End Using
+        Assert.Equal({False, False, False, True}, enabled)
+    End Sub
 End Class

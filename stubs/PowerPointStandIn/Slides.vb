@@ -325,7 +325,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 For Each s As Shape In Shapes.List.Where(Function(x) x.Visible <> MsoTriState.msoFalse)
                     g.DrawRectangle(Pens.Gray, s.Left * fx, s.Top * fy, Math.Max(1, s.Width * fx), Math.Max(1, s.Height * fy))
                 Next
-                picture.Save(FileName, Imaging.ImageFormat.Png)
+                ' Through a managed stream, so that a path joined with "\" is mapped as for other files.
+                Using file As IO.FileStream = IO.File.Create(FileName)
+                    picture.Save(file, Imaging.ImageFormat.Png)
+                End Using
             End Using
         End Sub
 
@@ -447,6 +450,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Function Add(ByVal Index As Integer, ByVal Layout As PpSlideLayout) As Slide
             Dim slide As Slide = AddSlide(Index, owner.SlideMaster.CustomLayouts(1))
             slide.Layout = Layout
+            ' A blank slide has no placeholders.
+            If Layout = PpSlideLayout.ppLayoutBlank Then slide.Shapes.List.RemoveAll(Function(s) s.Type = MsoShapeType.msoPlaceholder)
             Return slide
         End Function
 
