@@ -107,6 +107,7 @@ Public Class GalleryTests
         Dim gallery As XElement = s.Content("myFormsMenu").Elements().Single(Function(e) e.@label = "Test shapes")
         Dim index As Integer = CInt(s.Get(gallery.@id, "getItemCount")) - 1
         Assert.Equal(title, Tip(gallery, index))
+        Assert.Equal({54, 72}, {s.Get(gallery.@id, "getItemHeight"), s.Get(gallery.@id, "getItemWidth")})
         Dim entry As XElement = XDocument.Load(IO.Path.Combine(myObjects, "myObjects.xml")).Descendants().Single(Function(e) e.Value = title).Parent
         Dim thumbNail As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), entry.Elements().Single(Function(e) e.Name.LocalName = "thumbNail").Value.Replace("\", "/"))
         Assert.True(IO.File.Exists(thumbNail))
@@ -161,5 +162,15 @@ Public Class GalleryTests
             s.Click("saveMarkedObject")
         End Using
         Assert.Equal({False, False, False, True}, enabled)
+    End Sub
+
+    <Fact>
+    Public Sub SaveMarkedObjectWithoutShapesOnlySaysSo()
+        NewPresentation()
+        s.Content("myFormsMenu")
+        Using answer As New DialogAnswer(DialogResult.OK)
+            s.Click("saveMarkedObject")
+            Assert.EndsWith(": " & FenneRix.My.Resources.msgNoShapeSelectedError, Assert.Single(answer.Seen))
+        End Using
     End Sub
 End Class
