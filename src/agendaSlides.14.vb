@@ -254,10 +254,10 @@ Partial Public Class agendaSlides
                 ' 60 = 10 and (45 + 30) Mod 60 = 15, so "10:15".
                 Me.tempEnd = Format((CInt(tmpTime(0)) * 60 + Me.tempDuration + CInt(tmpTime(1))) \ 60, "00") & ":" & Format((CInt(tmpTime(1)) + Me.tempDuration) Mod 60, "00")
 
-                ' The tag is rebuilt as start, end, theme, responsible, location and a sixth
-                ' field, so only the two times change.
+                ' The tag is rebuilt as start, end, theme, responsible, location and any
+                ' further fields, so only the two times change.
                 tmpTreeNode.Tag = Me.tempStart & "&&&" & Me.tempEnd & "&&&" &
-                                  tmpTagString(2) & "&&&" & tmpTagString(3) & "&&&" & tmpTagString(4) & "&&&" & tmpTagString(5)
+                                  String.Join("&&&", tmpTagString, 2, tmpTagString.Length - 2)
                 writeAgendaNodeText(tmpTreeNode, Me.chkTime.Checked, Me.chkResponsible.Checked, Me.chkLocation.Checked)
                 'Startzeit für nächsten Eintrag festlegen
                 Me.tempStart = Me.tempEnd

@@ -384,7 +384,7 @@ Partial Public Class agendaSlides
 
             For Each pSubTreeNode As TreeNode In pTreeNode.Nodes
 
-                If Not oAktivChapterText Is Nothing Then
+                If Not oAktivSubChapterText Is Nothing Then
                     oAktivSubChapterText.Copy()
                     System.Windows.Forms.Application.DoEvents()          '' Allow the Ui to refresh / respond to events
                 End If
