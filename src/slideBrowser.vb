@@ -1025,7 +1025,7 @@ Public Class slideBrowser
 
             ' Only slideTitle and keywords1 are written back; the subcategory of a saved slide is
             ' not changed here.
-            For Each aRow As TempDS.slidesRow In tb.Rows
+            For Each aRow As TempDS.slidesRow In tb.Select()
                 Dim lslideNode As XmlNode = Nothing
                 lslideNode = xmlDocMySlides.SelectSingleNode(queryStart & "/*/qs:slide[qs:slideNumber='" & aRow.slideNumber & "']", nspmgr)
                 If Not lslideNode Is Nothing Then

@@ -325,7 +325,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 For Each s As Shape In Shapes.List.Where(Function(x) x.Visible <> MsoTriState.msoFalse)
                     g.DrawRectangle(Pens.Gray, s.Left * fx, s.Top * fy, Math.Max(1, s.Width * fx), Math.Max(1, s.Height * fy))
                 Next
-                picture.Save(FileName, Imaging.ImageFormat.Png)
+                ' Through a managed stream, so MONO_IOMAP maps "\" in the path (GDI+ would not).
+                Using stream As New IO.FileStream(FileName, IO.FileMode.Create)
+                    picture.Save(stream, Imaging.ImageFormat.Png)
+                End Using
             End Using
         End Sub
 
