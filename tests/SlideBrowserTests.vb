@@ -33,6 +33,10 @@ Public Class SlideBrowserTests
         Return b.panelSlides.Controls.OfType(Of PictureBox)().Where(Function(p) p.Tag IsNot Nothing).ToList()
     End Function
 
+    Private Shared Function Titles(ByVal b As FenneRix.slideBrowser) As List(Of String)
+        Return b.SlidesBindingSource.List.Cast(Of Object).Select(Function(r) CStr(r("slideTitle"))).ToList()
+    End Function
+
     Private Shared Function Title(ByVal s As PowerPoint.Slide) As String
         Return s.Shapes.Item("Title").TextFrame.TextRange.Text
     End Function
@@ -92,10 +96,9 @@ Public Class SlideBrowserTests
         WithBrowser(Sub(b)
                         tree.AddRange(b.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) b.TreeView1.Nodes(0).Text & "/" & n.Text))
                         b.TabControl1.SelectedTab = b.pageMySlides
-                        Dim rows = b.SlidesBindingSource.List.Cast(Of Object).Select(Function(r) CStr(r("slideTitle"))).ToList()
-                        b.SlidesBindingSource.Position = rows.IndexOf("A " & run)
+                        b.SlidesBindingSource.Position = Titles(b).IndexOf("A " & run)
                         b.BindingNavigatorDeleteItem.PerformClick()
-                        b.SlidesBindingSource.Position = b.SlidesBindingSource.List.Cast(Of Object).Select(Function(r) CStr(r("slideTitle"))).ToList().IndexOf("B " & run)
+                        b.SlidesBindingSource.Position = Titles(b).IndexOf("B " & run)
                         b.SlideTitleTextBox.Focus()
                         b.SlideTitleTextBox.Text = "Renamed " & run
                         b.Keywords1TextBox.Focus() ' leaving the box writes it to the row; under Mono the save's EndEdit does not
@@ -111,5 +114,13 @@ Public Class SlideBrowserTests
         kept.Close()
         Assert.Contains("B " & run, texts)
         Assert.DoesNotContain("A " & run, texts)
+        ' Deleting the last slide of the subcategory removes the subcategory too (after a Yes).
+        WithBrowser(Sub(b)
+                        b.TabControl1.SelectedTab = b.pageMySlides
+                        b.SlidesBindingSource.Position = Titles(b).IndexOf("Renamed " & run)
+                        b.BindingNavigatorDeleteItem.PerformClick()
+                    End Sub)
+        Assert.Empty(mine())
+        Assert.DoesNotContain(subCategory, XDocument.Load(IO.Path.Combine(folder, FenneRix.My.Resources.mySlidesXMLDoc)).Descendants(ns + "caption").Select(Function(x) x.Value))
     End Sub
 End Class
