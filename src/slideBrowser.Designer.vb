@@ -299,7 +299,6 @@ Partial Class slideBrowser
         '
         Me.SlidesBindingSource.DataMember = "slides"
         Me.SlidesBindingSource.DataSource = Me.TempDS
-        Me.SlidesBindingSource.Sort = "subCategory,slideTitle"
         '
         'TempDS
         '
@@ -435,6 +434,7 @@ Partial Class slideBrowser
         Me.SlidesBindingNavigator.PerformLayout()
         CType(Me.SlidesBindingSource, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.TempDS, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SlidesBindingSource.Sort = "subCategory,slideTitle"
         CType(Me.picSlideCollection, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
 
