@@ -268,12 +268,16 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         ''' <summary>SlideReset: each placeholder takes the place and size of the layout's placeholder of its type; missing ones are added.</summary>
         Sub ResetSlide(ByVal slide As Slide)
+            Dim taken As New List(Of Shape)
             For Each p As Shape In slide.CustomLayout.Shapes.List.Where(Function(s) s.Type = MsoShapeType.msoPlaceholder)
-                Dim mine As Shape = slide.Shapes.List.FirstOrDefault(Function(s) s.Type = MsoShapeType.msoPlaceholder AndAlso s.PlaceholderFormat.Type = p.PlaceholderFormat.Type)
+                ' Each slide placeholder follows one layout placeholder: the one of its type and "name" tag, else the first of its type still free.
+                Dim free As List(Of Shape) = slide.Shapes.List.Where(Function(s) s.Type = MsoShapeType.msoPlaceholder AndAlso s.PlaceholderFormat.Type = p.PlaceholderFormat.Type AndAlso Not taken.Contains(s)).ToList()
+                Dim mine As Shape = If(free.FirstOrDefault(Function(s) s.Tags("name") = p.Tags("name")), free.FirstOrDefault())
                 If mine Is Nothing Then
                     mine = slide.Shapes.AddShape(ShapeXml.Clone(p))
                     mine.TextFrame.Text = ""
                 End If
+                taken.Add(mine)
                 mine.Left = p.Left
                 mine.Top = p.Top
                 mine.Width = p.Width

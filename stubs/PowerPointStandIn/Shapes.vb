@@ -82,6 +82,26 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 Return Values.Count
             End Get
         End Property
+
+        ''' <summary>The adjustments a new AutoShape of that type has, with PowerPoint's default values.</summary>
+        Friend Sub SetDefaults(ByVal type As MsoAutoShapeType)
+            Values.Clear()
+            Select Case type
+                Case MsoAutoShapeType.msoShapeRightArrow, MsoAutoShapeType.msoShapeLeftArrow, MsoAutoShapeType.msoShapeUpArrow, MsoAutoShapeType.msoShapeDownArrow,
+                     MsoAutoShapeType.msoShapeLeftRightArrow, MsoAutoShapeType.msoShapeUpDownArrow, MsoAutoShapeType.msoShapeStripedRightArrow, MsoAutoShapeType.msoShapeNotchedRightArrow
+                    Values.AddRange({0.5F, 0.5F})
+                Case MsoAutoShapeType.msoShapePentagon, MsoAutoShapeType.msoShapeChevron
+                    Values.Add(0.5F)
+                Case MsoAutoShapeType.msoShapeRoundedRectangle, MsoAutoShapeType.msoShapeRound1Rectangle, MsoAutoShapeType.msoShapeSnip1Rectangle
+                    Values.Add(0.16667F)
+                Case MsoAutoShapeType.msoShapeRound2SameRectangle, MsoAutoShapeType.msoShapeRound2DiagRectangle, MsoAutoShapeType.msoShapeSnip2SameRectangle
+                    Values.AddRange({0.16667F, 0F})
+                Case MsoAutoShapeType.msoShapeSnip2DiagRectangle
+                    Values.AddRange({0F, 0.16667F})
+                Case MsoAutoShapeType.msoShapeSnipRoundRectangle
+                    Values.AddRange({0.16667F, 0.16667F})
+            End Select
+        End Sub
     End Class
 
     Public Class PlaceholderFormat
@@ -197,17 +217,22 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Function
 
         Public Function AddShape(ByVal Type As MsoAutoShapeType, ByVal Left As Single, ByVal Top As Single, ByVal Width As Single, ByVal Height As Single) As Shape
-            Return AddShape(New Shape With {.AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height})
+            Dim added As New Shape With {.AutoShapeType = Type, .Left = Left, .Top = Top, .Width = Width, .Height = Height}
+            added.Adjustments.SetDefaults(Type)
+            Return AddShape(added)
         End Function
 
         Public Function AddTextbox(ByVal Orientation As Integer, ByVal Left As Single, ByVal Top As Single, ByVal Width As Single, ByVal Height As Single) As Shape
             Return AddShape(New Shape With {.Type = MsoShapeType.msoTextBox, .Left = Left, .Top = Top, .Width = Width, .Height = Height})
         End Function
 
-        ''' <summary>Adds a placeholder of that type, at the place given or at 0/0.</summary>
-        Public Function AddPlaceholder(ByVal Type As PpPlaceholderType, Optional ByVal Left As Single = 0, Optional ByVal Top As Single = 0, Optional ByVal Width As Single = 100, Optional ByVal Height As Single = 50) As Shape
-            Dim shape As New Shape With {.Type = MsoShapeType.msoPlaceholder, .Left = Left, .Top = Top, .Width = Width, .Height = Height}
+        ''' <summary>Adds a placeholder of that type, at the place given, else (-1) where the master's placeholder of that type is, else at 0/0.</summary>
+        Public Function AddPlaceholder(ByVal Type As PpPlaceholderType, Optional ByVal Left As Single = -1, Optional ByVal Top As Single = -1, Optional ByVal Width As Single = -1, Optional ByVal Height As Single = -1) As Shape
+            Dim master As Master = If(TypeOf owner Is CustomLayout, CType(owner, CustomLayout).Master, If(TypeOf owner Is Slide, CType(owner, Slide).Master, Nothing))
+            Dim model As Shape = master?.Shapes.List.FirstOrDefault(Function(s) s.Type = MsoShapeType.msoPlaceholder AndAlso s.PlaceholderFormat.Type = Type)
+            Dim shape As New Shape With {.Type = MsoShapeType.msoPlaceholder, .Left = If(Left >= 0, Left, If(model?.Left, 0)), .Top = If(Top >= 0, Top, If(model?.Top, 0)), .Width = If(Width >= 0, Width, If(model?.Width, 100)), .Height = If(Height >= 0, Height, If(model?.Height, 50))}
             shape.PlaceholderFormat.Type = Type
+            If model IsNot Nothing Then shape.Name = model.Name
             Return AddShape(shape)
         End Function
 

@@ -256,7 +256,17 @@ Namespace Microsoft.Office.Interop.PowerPoint
     Public Class Slide
         Inherits SlideBase
         Public Property SlideID() As Integer
+        Private layoutField As CustomLayout
+        ''' <summary>Assigning a layout, even the one it has, applies it to a slide of a presentation: its placeholders take the layout's places.</summary>
         Public Property CustomLayout() As CustomLayout
+            Get
+                Return layoutField
+            End Get
+            Set(ByVal value As CustomLayout)
+                layoutField = value
+                If Presentation IsNot Nothing AndAlso value IsNot Nothing Then PresentationXml.ResetSlide(Me)
+            End Set
+        End Property
         Public Property Layout() As PpSlideLayout = PpSlideLayout.ppLayoutCustom
         Public Property FollowMasterBackground() As MsoTriState = MsoTriState.msoTrue
         Public Property DisplayMasterShapes() As MsoTriState = MsoTriState.msoTrue
@@ -441,6 +451,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Function AddSlide(ByVal Index As Integer, ByVal pCustomLayout As CustomLayout) As Slide
             Dim slide As New Slide With {.CustomLayout = pCustomLayout}
             PresentationXml.FillFromLayout(slide)
+            CType(slide.NotesPage(1), NotesPage).Shapes.AddPlaceholder(PpPlaceholderType.ppPlaceholderBody, 50, 400, 620, 300).Name = "Notes Placeholder"
+
             Return Insert(slide, Index)
         End Function
 
