@@ -144,7 +144,12 @@ Public Class ShapeJobsTests
         slide.Shapes.Range({1, 2}).Select()
         Dim ribbon As FenneRix.ribbonQS2007 = Host.AddIn.myRibbon
         Dim angle As Double = CDbl(ribbon.angles(ribbon.counterForArrows)) * Math.PI / 360
+        Dim asked As New List(Of String)
+        Dim note As PowerPointStandIn.RibbonUI.InvalidatedEventHandler = Sub(id) asked.Add(id)
+        AddHandler Host.Session.RibbonUI.Invalidated, note
         Host.Session.Click("adjustArrow")
+        RemoveHandler Host.Session.RibbonUI.Invalidated, note
+        Assert.Equal({"adjustArrow", "adjustArrowD"}, asked.ToArray())
         Assert.Equal(0.5 / Math.Tan(angle), arrow.Adjustments(2), 4)
         Assert.Equal(0.5F, arrow.Adjustments(1))
         Assert.Equal(100 / (2 * 50 * Math.Tan(angle)), chevron.Adjustments(1), 4)
@@ -199,12 +204,14 @@ Public Class ShapeJobsTests
         Dim slide As PowerPoint.Slide = Blank()
         Dim pres As PowerPoint.Presentation = slide.Parent
         Dim other As PowerPoint.Slide = pres.Slides.AddSlide(2, pres.SlideMaster.CustomLayouts(4))
-        Host.Session.Click("slCh")
         Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
         Host.Session.Click("slAt")
         Assert.Equal(Lang.msoLanguageIDGermanAustria, slide.Shapes(1).TextFrame.TextRange.LanguageID)
         Assert.Equal(Lang.msoLanguageIDEnglishUS, other.Shapes(1).TextFrame.TextRange.LanguageID)
         Assert.Equal(Lang.msoLanguageIDEnglishUS, pres.DefaultLanguageID)
+        pres.Slides.Range({1, 2}).Select()
+        Host.Session.Click("slCh")
+        Assert.Equal({Lang.msoLanguageIDSwissGerman, Lang.msoLanguageIDSwissGerman}, {slide, other}.Select(Function(s) s.Shapes(1).TextFrame.TextRange.LanguageID).ToArray())
     End Sub
 
     <Fact>

@@ -418,6 +418,12 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Clipboard.Put(Me)
         End Sub
 
+        ''' <summary>Selects these slides in the active window (a slide selection, as in the thumbnails or slide sorter).</summary>
+        Public Sub [Select]()
+            Dim window As DocumentWindow = Application.Current.ActiveWindow
+            If window IsNot Nothing Then window.Selection.SetSlides(List.Cast(Of Slide).ToList())
+        End Sub
+
         Public Sub Delete()
             For Each s As Slide In List.ToList()
                 s.Delete()
@@ -452,7 +458,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Dim slide As New Slide With {.CustomLayout = pCustomLayout}
             PresentationXml.FillFromLayout(slide)
             CType(slide.NotesPage(1), NotesPage).Shapes.AddPlaceholder(PpPlaceholderType.ppPlaceholderBody, 50, 400, 620, 300).Name = "Notes Placeholder"
-
             Return Insert(slide, Index)
         End Function
 
