@@ -1,4 +1,3 @@
-Imports System.Xml
 Imports Microsoft.Office.Core
 Imports Microsoft.Office.Interop.PowerPoint
 

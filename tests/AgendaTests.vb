@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports FenneRix
-
 ''' <summary>The agenda button's dialog: agenda and outline created, updated, saved and loaded.</summary>
 Public Class AgendaTests
 

@@ -1,5 +1,3 @@
-Imports PowerPointStandIn
-
 ''' <summary>The object, corporate object and text box galleries, and my objects (save, insert, manage).</summary>
 Public Class GalleryTests
     Private Shared ReadOnly s As HostSession = Host.Session

@@ -1,5 +1,3 @@
-Imports PowerPointStandIn
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

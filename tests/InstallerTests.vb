@@ -1,5 +1,3 @@
-Imports System.Xml.Linq
-
 ''' <summary>The installer's after-install action, run by Mono's installutil on FenneRix.dll as setup runs it.</summary>
 Public Class InstallerTests
 

@@ -1,6 +1,3 @@
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
-Imports Office = Microsoft.Office.Core
-
 ''' <summary>Issue 4: new presentation, design, reset/clear jobs, title, subtitle, full, half and quarter pages.</summary>
 Public Class LayoutJobsTests
     Private Const TitleAndContent As Integer = 4

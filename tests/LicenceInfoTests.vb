@@ -1,5 +1,3 @@
-Imports PowerPointStandIn
-
 ''' <summary>
 ''' The licence dialog, the info dialog with its update check, and help, each started from its
 ''' ribbon button; the vendor's servers are the stand-ins, on loopback ports of this test.

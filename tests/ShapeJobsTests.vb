@@ -1,5 +1,3 @@
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
-Imports Office = Microsoft.Office.Core
 Imports Lang = Microsoft.Office.Core.MsoLanguageID
 
 ''' <summary>Issue 5: special shapes, labels, guide lines, shape finder, harvey balls, dock, apply, adjust, text formatter, languages.</summary>

@@ -1,5 +1,3 @@
-Imports System.Xml.Linq
-
 Public Class SlideBrowserTests
     ''' <summary>Opens the slide browser (modal) and runs act on it; message boxes it raises are answered Yes.</summary>
     Private Shared Sub WithBrowser(ByVal act As Action(Of FenneRix.slideBrowser))

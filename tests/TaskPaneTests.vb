@@ -1,5 +1,4 @@
 Imports Microsoft.Office.Core
-Imports FenneRix
 
 ''' <summary>The four task-pane toggles: each shows and hides its pane, whose action changes the current slide.</summary>
 Public Class TaskPaneTests

@@ -1,11 +1,6 @@
 ' Stand-in for PowerPoint and the VSTO runtime: the start of the host program. It does what
 ' PowerPoint and VSTO do with an add-in and no more: load it, run its life cycle, ask its ribbon
 ' XML and dispatch the ribbon's callbacks by name, and show a host window.
-Imports System.Reflection
-Imports System.Xml.Linq
-Imports Microsoft.Office.Core
-Imports Microsoft.Office.Tools
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 
 Namespace PowerPointStandIn
 

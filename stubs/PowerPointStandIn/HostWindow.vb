@@ -1,8 +1,5 @@
 ' Stand-in for PowerPoint's main window: the ribbon built from the add-in's customUI XML, the
 ' active presentation's slides and the current slide's shapes, the task panes, and a host menu.
-Imports System.Xml.Linq
-Imports Microsoft.Office.Core
-Imports PowerPoint = Microsoft.Office.Interop.PowerPoint
 
 Namespace PowerPointStandIn
 

@@ -1,6 +1,5 @@
 ' Stand-in for PowerPoint's application, presentations, windows and selection
 ' (Microsoft.Office.Interop.PowerPoint), kept in memory. Not PowerPoint.
-Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

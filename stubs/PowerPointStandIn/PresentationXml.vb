@@ -1,9 +1,6 @@
 ' Stand-in for PowerPoint's file format and clipboard: presentations and templates are saved and
 ' opened as plain XML of the in-memory model; Copy and Paste go through an in-process clipboard.
 ' Not PowerPoint's format.
-Imports System.Reflection
-Imports System.Xml.Linq
-Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

@@ -1,6 +1,5 @@
 ' Stand-in for PowerPoint's shapes (Microsoft.Office.Interop.PowerPoint): shapes with name, type,
 ' tags, position, size, adjustments and text, kept in memory. Not PowerPoint.
-Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

@@ -1,6 +1,5 @@
 ' Stand-in for PowerPoint's slides, layouts, masters and designs (Microsoft.Office.Interop.PowerPoint),
 ' kept in memory. Not PowerPoint.
-Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

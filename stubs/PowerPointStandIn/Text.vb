@@ -1,6 +1,5 @@
 ' Stand-in for PowerPoint's text (Microsoft.Office.Interop.PowerPoint): a shape's text with one
 ' font, paragraph format and language. Not PowerPoint.
-Imports Microsoft.Office.Core
 
 Namespace Microsoft.Office.Interop.PowerPoint
 

@@ -1,8 +1,6 @@
 ' Stand-in for the vendor's licence server and update server: two small HTTP servers on 127.0.0.1.
 ' The licence server refuses every key; the update server answers a product's current version and
 ' download address from a small data file it reads on each query. Not the vendor's servers.
-Imports System.Net
-Imports System.Xml.Linq
 
 Namespace PowerPointStandIn
 
