@@ -1,13 +1,6 @@
 ''' <summary>The agenda button's dialog: agenda and outline created, updated, saved and loaded.</summary>
 Public Class AgendaTests
 
-    ''' <summary>A new presentation; the first one shows the activator dialog, which is closed.</summary>
-    Private Shared Function NewPres() As PowerPoint.Presentation
-        Using New DialogAnswer(DialogResult.Cancel)
-            Return Host.NewPresentation()
-        End Using
-    End Function
-
     ''' <summary>Clicks the agenda button; act fills the dialog (message boxes get OK). Returns the texts seen.</summary>
     Private Shared Function WithDialog(ByVal act As Action(Of agendaSlides)) As List(Of String)
         Dim handled As Boolean = False
@@ -48,7 +41,7 @@ Public Class AgendaTests
 
     <Fact>
     Public Sub AgendaCreateThenUpdateKeepsUserSlides()
-        Dim pres = NewPres()
+        Dim pres = Host.NewPresentation()
         WithDialog(Sub(d)
                        ' The sample has two items; a third of 45 minutes goes after them.
                        d.TreeView2.SelectedNode = d.TreeView2.Nodes(1)
@@ -84,7 +77,7 @@ Public Class AgendaTests
 
     <Fact>
     Public Sub OutlineCreateThenUpdate()
-        Dim pres = NewPres()
+        Dim pres = Host.NewPresentation()
         WithDialog(Sub(d) Run(d, "btnCreateOutline_Click"))
         Assert.Equal(4, pres.Slides.Count)
         Assert.Equal({"Introduction", "Results"}, Tagged(pres.Slides(2), "outlineAktivItem"))
@@ -108,7 +101,7 @@ Public Class AgendaTests
 
     <Fact>
     Public Sub AgendaSaveThenLoadGivesTheSameItems()
-        NewPres()
+        Host.NewPresentation()
         Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "b-agenda-test.schedule")
         Dim saved As String() = Nothing, loaded As String() = Nothing
         WithDialog(Sub(d)
@@ -131,7 +124,7 @@ Public Class AgendaTests
 
     <Fact>
     Public Sub AgendaTimeRules()
-        NewPres()
+        Host.NewPresentation()
         Dim seen As List(Of String) = Nothing
         WithDialog(Sub(d)
                        ' A start time that is not hh:mm gets the add-in's own message (a nested dialog,

@@ -10,13 +10,6 @@ Public Class GalleryTests
         Return CStr(s.Call(gallery.@getItemSupertip, New RibbonControl(gallery.@id), index))
     End Function
 
-    ''' <summary>A new presentation; the first window of a session shows the activator, closed as a user would.</summary>
-    Private Shared Function NewPresentation() As PowerPoint.Presentation
-        Using New DialogAnswer(DialogResult.Cancel)
-            Return Host.NewPresentation()
-        End Using
-    End Function
-
     ''' <summary>The selection of the active window, as names.</summary>
     Private Shared Function Selected() As String()
         Return s.Application.ActiveWindow.Selection.ShapeRange.Cast(Of PowerPoint.Shape).Select(Function(x) x.Name).ToArray()
@@ -24,7 +17,7 @@ Public Class GalleryTests
 
     <Fact>
     Public Sub ObjectGalleryInsertsTheLibraryShapeSelected()
-        Dim slide As PowerPoint.Slide = NewPresentation().Slides(1)
+        Dim slide As PowerPoint.Slide = Host.NewPresentation().Slides(1)
         Dim menu As XElement = s.Content("formsMenu")
         Dim arrows As XElement = Gallery(menu, "objArrows")
         Assert.Equal("Pfeile", arrows.@label)
@@ -46,7 +39,7 @@ Public Class GalleryTests
             Dim xml As String = IO.File.ReadAllText(IO.Path.Combine(library, "objects.xml")).Replace("objects.pptx", "corporate.pptx").Replace(">obj", ">corp").Replace("Kästen", "Firmenkästen")
             IO.File.WriteAllText(IO.Path.Combine(folder, FenneRix.My.Resources.corporateObjectsXmlDoc), xml)
             s.Call("Ribbon_Load", s.RibbonUI)   ' the corporate library is read when the ribbon loads
-            Dim slide As PowerPoint.Slide = NewPresentation().Slides(1)
+            Dim slide As PowerPoint.Slide = Host.NewPresentation().Slides(1)
             Dim menu As XElement = s.Content("formsMenu")
             Dim ids As String() = menu.Elements().Select(Function(e) e.@id).ToArray()
             Assert.Equal({"corpArrows", "corpBoxes", "mSepCorpObj", "objArrows", "objBoxes"}, ids.Take(5))
@@ -64,7 +57,7 @@ Public Class GalleryTests
 
     <Fact>
     Public Sub TextBoxGalleryInsertsTheLibraryTextBox()
-        Dim slide As PowerPoint.Slide = NewPresentation().Slides(1)
+        Dim slide As PowerPoint.Slide = Host.NewPresentation().Slides(1)
         Dim menu As XElement = s.Content("textBoxesMenu")
         Assert.Equal("insertTextBoxAction", Gallery(menu, "tbNotes").@onAction)
         Assert.Equal(2, s.Get("tbNotes", "getItemCount"))
@@ -80,7 +73,7 @@ Public Class GalleryTests
 
     ''' <summary>A new presentation with one oval selected on its slide, the my-objects menu shown.</summary>
     Private Shared Function SelectedOval() As PowerPoint.Slide
-        Dim slide As PowerPoint.Slide = NewPresentation().Slides(1)
+        Dim slide As PowerPoint.Slide = Host.NewPresentation().Slides(1)
         slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeOval, 100, 100, 80, 40).Name = "myOval"
         slide.Shapes.Range({slide.Shapes.Count}).Select()
         s.Content("myFormsMenu")
@@ -164,7 +157,7 @@ Public Class GalleryTests
 
     <Fact>
     Public Sub SaveMarkedObjectWithoutShapesOnlySaysSo()
-        NewPresentation()
+        Host.NewPresentation()
         s.Content("myFormsMenu")
         Using answer As New DialogAnswer(DialogResult.OK)
             s.Click("saveMarkedObject")

@@ -20,9 +20,14 @@ Public Module Host
         End Get
     End Property
 
-    ''' <summary>A new presentation from the shipped template, its first slide current.</summary>
+    ''' <summary>
+    ''' A new presentation from the shipped template, its first slide current. The session's first
+    ''' window shows the add-in's activator (and info), closed as a user would.
+    ''' </summary>
     Public Function NewPresentation() As PowerPoint.Presentation
-        Session.Click("newPres")
+        Using New DialogAnswer(DialogResult.Cancel)
+            Session.Click("newPres")
+        End Using
         Return Session.Application.ActivePresentation
     End Function
 End Module

@@ -3,13 +3,6 @@ Public Class LayoutJobsTests
     Private Const TitleAndContent As Integer = 4
     Private Const Blank As Integer = 14
 
-    ''' <summary>newPres, past the activator that the add-in shows at the session's first window.</summary>
-    Friend Shared Function NewPres() As PowerPoint.Presentation
-        Using New DialogAnswer(DialogResult.Cancel)
-            Return Host.NewPresentation()
-        End Using
-    End Function
-
     ''' <summary>A presentation of PowerPoint's own design with one slide.</summary>
     Friend Shared Function OtherDesignPres() As PowerPoint.Presentation
         Using New DialogAnswer(DialogResult.Cancel)
@@ -21,7 +14,7 @@ Public Class LayoutJobsTests
 
     ''' <summary>A new presentation from the template, its slide on layout index.</summary>
     Friend Shared Function SlideOn(ByVal index As Integer) As PowerPoint.Slide
-        Dim pres As PowerPoint.Presentation = NewPres()
+        Dim pres As PowerPoint.Presentation = Host.NewPresentation()
         Dim slide As PowerPoint.Slide = pres.Slides.AddSlide(1, pres.SlideMaster.CustomLayouts(index))
         pres.Slides(2).Delete()
         Return slide
@@ -37,7 +30,7 @@ Public Class LayoutJobsTests
 
     <Fact>
     Public Sub NewPresIsTheTemplateWithNumbersAndNoGuideLines()
-        Dim pres As PowerPoint.Presentation = NewPres()
+        Dim pres As PowerPoint.Presentation = Host.NewPresentation()
         Assert.Equal("FenneRix", pres.SlideMaster.Design.Name)
         Assert.Equal(1, pres.Slides.Count)
         Assert.Equal("Title Slide", pres.Slides(1).CustomLayout.Name)

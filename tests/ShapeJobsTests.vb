@@ -47,7 +47,7 @@ Public Class ShapeJobsTests
 
     <Fact>
     Public Sub GuideLinesShowAndHideOnEveryLayout()
-        Dim pres As PowerPoint.Presentation = LayoutJobsTests.NewPres()
+        Dim pres As PowerPoint.Presentation = Host.NewPresentation()
         Assert.False(CBool(Host.Session.Get("guideLines", "getPressed")))
         Host.Session.Click("guideLines")
         Dim guides = pres.SlideMaster.CustomLayouts.Cast(Of PowerPoint.CustomLayout).Select(Function(l) LayoutJobsTests.Tagged(l, "guideLines")).ToList()
@@ -61,7 +61,7 @@ Public Class ShapeJobsTests
 
     <Fact>
     Public Sub SlideShowAndPrintHideTheMastersGuideLines()
-        Dim pres As PowerPoint.Presentation = LayoutJobsTests.NewPres()
+        Dim pres As PowerPoint.Presentation = Host.NewPresentation()
         Dim guide As PowerPoint.Shape = pres.SlideMaster.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 720, 540)
         guide.Tags.Add("name", "guideLines")
         Dim app As PowerPoint.Application = Host.Session.Application

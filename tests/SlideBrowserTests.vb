@@ -42,10 +42,7 @@ Public Class SlideBrowserTests
     <Fact>
     Public Sub BrowseSearchAndInsertAfterCurrentSlide()
         Dim pres As PowerPoint.Presentation
-        ' The first window of the session shows the activator (and info): closed as a user would.
-        Using New DialogAnswer(DialogResult.Cancel)
-            pres = Host.NewPresentation()
-        End Using
+        pres = Host.NewPresentation()
         pres.SlideMaster.HeadersFooters.Footer.Text = "Footer of the presentation"
         Dim found As New List(Of String)
         WithBrowser(Sub(b)
@@ -69,9 +66,7 @@ Public Class SlideBrowserTests
     <Fact>
     Public Sub MySlidesTakeUpRenameAndDelete()
         Dim pres As PowerPoint.Presentation
-        Using New DialogAnswer(DialogResult.Cancel)
-            pres = Host.NewPresentation()
-        End Using
+        pres = Host.NewPresentation()
         Dim run As String = Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim subCategory As String = "Test " & run
         For Each caption As String In {"A " & run, "B " & run}

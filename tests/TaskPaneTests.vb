@@ -15,9 +15,7 @@ Public Class TaskPaneTests
 
     ''' <summary>Slide 1 of a new presentation; the first window activation's dialogs are closed.</summary>
     Private Shared Function NewSlide() As PowerPoint.Slide
-        Using New DialogAnswer(DialogResult.Cancel)
-            Return Host.NewPresentation().Slides(1)
-        End Using
+        Return Host.NewPresentation().Slides(1)
     End Function
 
     Private Shared Function Pressed(ByVal id As String) As Boolean
