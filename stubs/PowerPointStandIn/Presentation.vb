@@ -107,8 +107,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Default Public ReadOnly Property Item(ByVal Index As Object) As Presentation
             Get
-                If TypeOf Index Is String Then Return List.First(Function(p) p.Name = CStr(Index) OrElse p.FullName = CStr(Index))
-                Return List(CInt(Index) - 1)
+                Return ByNumberOrName(Index, Function(p, name) p.Name = name OrElse p.FullName = name)
             End Get
         End Property
 

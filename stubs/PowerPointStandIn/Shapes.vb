@@ -17,6 +17,23 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return List.ToList().GetEnumerator()
         End Function
+
+        ''' <summary>A number gives that item (1-based); a string the first item it matches.</summary>
+        Protected Function ByNumberOrName(ByVal Index As Object, ByVal matches As Func(Of T, String, Boolean)) As T
+            If TypeOf Index Is String Then Return List.First(Function(x) matches(x, CStr(Index)))
+            Return List(CInt(Index) - 1)
+        End Function
+
+        ''' <summary>What Range picks: every item for Nothing, one for a number or name, else one for each entry of the array.</summary>
+        Protected Function Picked(ByVal Index As Object, ByVal item As Func(Of Object, T)) As List(Of T)
+            If Index Is Nothing Then Return List.ToList()
+            If TypeOf Index Is String OrElse Not TypeOf Index Is IEnumerable Then Return New List(Of T) From {item(Index)}
+            Dim result As New List(Of T)
+            For Each i As Object In CType(Index, IEnumerable)
+                result.Add(item(i))
+            Next
+            Return result
+        End Function
     End Class
 
     Public Class Tags
@@ -245,13 +262,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Function
 
         Public Function Range(Optional ByVal Index As Object = Nothing) As ShapeRange
-            If Index Is Nothing Then Return New ShapeRange(List)
-            If TypeOf Index Is String OrElse Not TypeOf Index Is IEnumerable Then Return New ShapeRange({Item(Index)})
-            Dim picked As New List(Of Shape)
-            For Each i As Object In CType(Index, IEnumerable)
-                picked.Add(Item(i))
-            Next
-            Return New ShapeRange(picked)
+            Return New ShapeRange(Picked(Index, Function(i) Item(i)))
         End Function
 
         Public Sub SelectAll()
@@ -293,8 +304,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Default Public ReadOnly Property Item(ByVal Index As Object) As Shape
             Get
-                If TypeOf Index Is String Then Return List.First(Function(s) s.Name = CStr(Index))
-                Return List(CInt(Index) - 1)
+                Return ByNumberOrName(Index, Function(s, name) s.Name = name)
             End Get
         End Property
 

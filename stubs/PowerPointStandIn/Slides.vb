@@ -189,8 +189,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Default Public ReadOnly Property Item(ByVal Index As Object) As CustomLayout
             Get
-                If TypeOf Index Is String Then Return List.First(Function(l) l.Name = CStr(Index))
-                Return List(CInt(Index) - 1)
+                Return ByNumberOrName(Index, Function(l, name) l.Name = name)
             End Get
         End Property
 
@@ -234,8 +233,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Default Public ReadOnly Property Item(ByVal Index As Object) As Design
             Get
-                If TypeOf Index Is String Then Return List.First(Function(d) d.Name = CStr(Index))
-                Return List(CInt(Index) - 1)
+                Return ByNumberOrName(Index, Function(d, name) d.Name = name)
             End Get
         End Property
 
@@ -443,8 +441,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Default Public ReadOnly Property Item(ByVal Index As Object) As Slide
             Get
-                If TypeOf Index Is String Then Return List.First(Function(s) s.Name = CStr(Index))
-                Return List(CInt(Index) - 1)
+                Return ByNumberOrName(Index, Function(s, name) s.Name = name)
             End Get
         End Property
 
@@ -478,13 +475,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Function
 
         Public Function Range(Optional ByVal Index As Object = Nothing) As SlideRange
-            If Index Is Nothing Then Return New SlideRange(List)
-            If TypeOf Index Is String OrElse Not TypeOf Index Is IEnumerable Then Return New SlideRange({Item(Index)})
-            Dim picked As New List(Of Slide)
-            For Each i As Object In CType(Index, IEnumerable)
-                picked.Add(Item(i))
-            Next
-            Return New SlideRange(picked)
+            Return New SlideRange(Picked(Index, Function(i) Item(i)))
         End Function
 
         ''' <summary>Inserts slides SlideStart..SlideEnd of the file after Index; they take this presentation's layouts of the same name.</summary>
