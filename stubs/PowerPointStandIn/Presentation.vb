@@ -66,10 +66,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Save()
         End Sub
 
-        Public Sub SaveCopyAs(ByVal FileName As String)
-            PresentationXml.Save(Me, FileName)
-        End Sub
-
         Public Sub Close()
             Application.ClosePresentation(Me)
         End Sub
@@ -77,7 +73,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
         ''' <summary>The template's designs replace this presentation's; slides keep their layout by name where it exists.</summary>
         Public Sub ApplyTemplate(ByVal FileName As String)
             Dim template As Presentation = PresentationXml.Load(FileName)
-            Dim oldDesigns As List(Of Design) = Designs.List.ToList()
             Designs.List.Clear()
             For Each d As Design In template.Designs.List
                 Designs.Append(d)
@@ -90,10 +85,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public Sub ApplyTheme(ByVal themeName As String)
             ApplyTemplate(themeName)
-        End Sub
-
-        Public Sub NewWindow()
-            Application.OpenWindow(Me)
         End Sub
     End Class
 

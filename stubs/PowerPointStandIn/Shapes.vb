@@ -134,7 +134,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Property Top() As Single
         Public Property Width() As Single = 100
         Public Property Height() As Single = 50
-        Public Property Rotation() As Single
         Public Property Visible() As MsoTriState = MsoTriState.msoTrue
         Public Property HasChart() As MsoTriState = MsoTriState.msoFalse
         Public Property HasTextFrame() As MsoTriState = MsoTriState.msoTrue
@@ -162,11 +161,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public Sub Copy()
             Clipboard.Put(New ShapeRange({Me}))
-        End Sub
-
-        Public Sub Cut()
-            Copy()
-            Delete()
         End Sub
 
         Public Function Duplicate() As ShapeRange
@@ -264,10 +258,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Function Range(Optional ByVal Index As Object = Nothing) As ShapeRange
             Return New ShapeRange(Picked(Index, Function(i) Item(i)))
         End Function
-
-        Public Sub SelectAll()
-            Range().Select()
-        End Sub
 
         Public ReadOnly Property Placeholders() As ShapeRange
             Get
@@ -418,11 +408,6 @@ Namespace Microsoft.Office.Interop.PowerPoint
 
         Public Sub Copy()
             Clipboard.Put(Me)
-        End Sub
-
-        Public Sub Cut()
-            Copy()
-            Delete()
         End Sub
 
         Public Sub Delete()
