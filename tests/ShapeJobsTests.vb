@@ -6,10 +6,6 @@ Public Class ShapeJobsTests
         Return LayoutJobsTests.SlideOn(14)
     End Function
 
-    Private Shared Function Add(ByVal slide As PowerPoint.Slide, ByVal type As Office.MsoAutoShapeType, ByVal left As Single, ByVal top As Single, ByVal width As Single, ByVal height As Single) As PowerPoint.Shape
-        Return slide.Shapes.AddShape(type, left, top, width, height)
-    End Function
-
     Private Shared Function Enabled(ByVal id As String) As Boolean
         Return CBool(Host.Session.Get(id, "getEnabled"))
     End Function
@@ -76,9 +72,9 @@ Public Class ShapeJobsTests
     <Fact>
     Public Sub ShapeFinderSelectsShapesOfTheSameKind()
         Dim slide As PowerPoint.Slide = Blank()
-        Dim a = Add(slide, Office.MsoAutoShapeType.msoShapeOval, 0, 0, 10, 10)
-        Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 20, 0, 10, 10)
-        Dim c = Add(slide, Office.MsoAutoShapeType.msoShapeOval, 40, 0, 30, 30)
+        Dim a = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeOval, 0, 0, 10, 10)
+        slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 20, 0, 10, 10)
+        Dim c = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeOval, 40, 0, 30, 30)
         a.Select()
         Host.Session.Click("shapeFinder")
         Assert.Equal({a.Name, c.Name}, Host.Session.Application.ActiveWindow.Selection.ShapeRange.Cast(Of PowerPoint.Shape).Select(Function(s) s.Name).ToArray())
@@ -104,8 +100,8 @@ Public Class ShapeJobsTests
     <Fact>
     Public Sub DocksPlaceShapesAgainstTheFirst()
         Dim slide As PowerPoint.Slide = Blank()
-        Dim first = Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 100, 100, 80, 40)
-        Dim other = Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 300, 300, 20, 10)
+        Dim first = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 100, 100, 80, 40)
+        Dim other = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 300, 300, 20, 10)
         slide.Shapes.Range({1, 2}).Select()
         Host.Session.Click("dockLeft")
         Assert.Equal(80, other.Left)
@@ -121,9 +117,9 @@ Public Class ShapeJobsTests
     <Fact>
     Public Sub AppliesSizeShapesLikeTheFirst()
         Dim slide As PowerPoint.Slide = Blank()
-        Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 80, 40)
-        Dim b = Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 20, 10)
-        Dim c = Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 30, 15)
+        slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 80, 40)
+        Dim b = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 20, 10)
+        Dim c = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 30, 15)
         slide.Shapes.Range({1, 2}).Select()
         Host.Session.Click("applyWidth")
         Assert.Equal({80.0F, 10.0F}, {b.Width, b.Height})
@@ -137,8 +133,8 @@ Public Class ShapeJobsTests
     <Fact>
     Public Sub AdjustArrowCyclesThePointAngle()
         Dim slide As PowerPoint.Slide = Blank()
-        Dim arrow = Add(slide, Office.MsoAutoShapeType.msoShapeRightArrow, 0, 0, 200, 50)
-        Dim chevron = Add(slide, Office.MsoAutoShapeType.msoShapeChevron, 0, 100, 50, 100)
+        Dim arrow = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRightArrow, 0, 0, 200, 50)
+        Dim chevron = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeChevron, 0, 100, 50, 100)
         slide.Shapes.Range({1, 2}).Select()
         Dim ribbon As FenneRix.ribbonQS2007 = Host.AddIn.myRibbon
         Dim angle As Double = CDbl(ribbon.angles(ribbon.counterForArrows)) * Math.PI / 360
@@ -157,8 +153,8 @@ Public Class ShapeJobsTests
     <Fact>
     Public Sub AdjustCornerCyclesTheRounding()
         Dim slide As PowerPoint.Slide = Blank()
-        Dim rounded = Add(slide, Office.MsoAutoShapeType.msoShapeRoundedRectangle, 0, 0, 100, 50)
-        Dim snip = Add(slide, Office.MsoAutoShapeType.msoShapeSnip2DiagRectangle, 0, 100, 100, 50)
+        Dim rounded = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRoundedRectangle, 0, 0, 100, 50)
+        Dim snip = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeSnip2DiagRectangle, 0, 100, 100, 50)
         slide.Shapes.Range({1, 2}).Select()
         Dim counter As Integer = Host.AddIn.myRibbon.counterForCorners
         Host.Session.Click("adjustCornerD")
@@ -173,7 +169,7 @@ Public Class ShapeJobsTests
         Dim slide As PowerPoint.Slide = Blank()
         Dim box = slide.Shapes.AddTextbox(1, 0, 0, 200, 50)
         box.TextFrame.TextRange.Text = "Some text"
-        Dim shape = Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 100, 200, 50)
+        Dim shape = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 100, 200, 50)
         shape.TextFrame.TextRange.Text = "More text"
         box.Select()
         Host.Session.Click("textFormatter")
@@ -189,7 +185,7 @@ Public Class ShapeJobsTests
     Public Sub PresentationLanguageSetsAllText()
         Dim slide As PowerPoint.Slide = Blank()
         Dim pres As PowerPoint.Presentation = slide.Parent
-        Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
+        slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
         Host.Session.Click("plFr")
         Assert.Equal(Lang.msoLanguageIDFrench, pres.DefaultLanguageID)
         Assert.Equal(Lang.msoLanguageIDFrench, slide.Shapes(1).TextFrame.TextRange.LanguageID)
@@ -202,7 +198,7 @@ Public Class ShapeJobsTests
         Dim slide As PowerPoint.Slide = Blank()
         Dim pres As PowerPoint.Presentation = slide.Parent
         Dim other As PowerPoint.Slide = pres.Slides.AddSlide(2, pres.SlideMaster.CustomLayouts(4))
-        Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
+        slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
         Host.Session.Click("slAt")
         Assert.Equal(Lang.msoLanguageIDGermanAustria, slide.Shapes(1).TextFrame.TextRange.LanguageID)
         Assert.Equal(Lang.msoLanguageIDEnglishUS, other.Shapes(1).TextFrame.TextRange.LanguageID)
@@ -215,9 +211,9 @@ Public Class ShapeJobsTests
     <Fact>
     Public Sub SelectionLanguageSetsTheSelectionAndGroups()
         Dim slide As PowerPoint.Slide = Blank()
-        Dim a = Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
-        Dim b = Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
-        Dim c = Add(slide, Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
+        Dim a = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
+        Dim b = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
+        Dim c = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 0, 10, 10)
         Dim group As PowerPoint.Shape = slide.Shapes.Range({2, 3}).Group()
         slide.Shapes.Range({2}).Select()
         Host.Session.Click("lUk")
@@ -231,9 +227,9 @@ Public Class ShapeJobsTests
     <Fact>
     Public Sub GetEnabledFollowsTheSelection()
         Dim slide As PowerPoint.Slide = Blank()
-        Dim arrow = Add(slide, Office.MsoAutoShapeType.msoShapeUpArrow, 0, 0, 10, 10)
-        Add(slide, Office.MsoAutoShapeType.msoShapeRoundedRectangle, 0, 0, 10, 10)
-        Dim ball = Add(slide, Office.MsoAutoShapeType.msoShapeOval, 0, 0, 10, 10)
+        Dim arrow = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeUpArrow, 0, 0, 10, 10)
+        slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRoundedRectangle, 0, 0, 10, 10)
+        Dim ball = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeOval, 0, 0, 10, 10)
         ball.Tags.Add("name", "harvey5")
         Dim ids As String() = {"dockLeft", "applyBothD", "shapeFinder", "harveyPlus", "adjustArrow", "adjustCornerD", "textFormatter", "lFr"}
         Dim states = Function() ids.Select(Function(id) Enabled(id)).ToArray()
@@ -245,7 +241,7 @@ Public Class ShapeJobsTests
         Assert.Equal({True, True, False, False, True, True, True, True}, states())
         ball.Select()
         Assert.Equal({False, False, True, True, False, False, True, True}, states())
-        Dim tagged = Add(slide, Office.MsoAutoShapeType.msoShapeOval, 0, 0, 10, 10)
+        Dim tagged = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeOval, 0, 0, 10, 10)
         tagged.Tags.Add("name", "hat")
         tagged.Select()
         Assert.False(Enabled("harveyMinusD"))
