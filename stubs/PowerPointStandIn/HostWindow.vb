@@ -114,9 +114,8 @@ Namespace PowerPointStandIn
             Dim item As ToolStripItem = Nothing
             Select Case element.Name.LocalName
                 Case "button", "toggleButton"
-                    Dim button As New ToolStripMenuItem(Label(element)) With {.CheckOnClick = False}
-                    AddHandler button.Click, Sub() Run(Sub() session.Click(id))
-                    item = If(inMenu, CType(button, ToolStripItem), New ToolStripButton(button.Text, Nothing, Sub() Run(Sub() session.Click(id))))
+                    Dim click As EventHandler = Sub() Run(Sub() session.Click(id))
+                    item = If(inMenu, CType(New ToolStripMenuItem(Label(element), Nothing, click), ToolStripItem), New ToolStripButton(Label(element), Nothing, click))
                 Case "menu", "gallery"
                     Dim menu As New ToolStripMenuItem(Label(element))
                     For Each child As XElement In element.Elements()
