@@ -790,6 +790,7 @@ Public NotInheritable Class ThisAddIn
                     ' Widths are in pixels: 250 for charts, symbols and duplicate shapes, and 280
                     ' for arrows.
                     ctpCharts = createCtpCharts(250, True)
+                    ctpChartsPressed = True
                 Catch ex As Exception
                     Try
                         newLogWriter.writeEntry(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message, ex.StackTrace)
@@ -813,6 +814,7 @@ Public NotInheritable Class ThisAddIn
             Finally
                 Try
                     ctpArrows = createCtpArrows(280, True)
+                    ctpArrowsPressed = True
                 Catch ex As Exception
                     Try
                         newLogWriter.writeEntry(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message, ex.StackTrace)
@@ -836,6 +838,7 @@ Public NotInheritable Class ThisAddIn
             Finally
                 Try
                     ctpDuplicateShapes = createCtpDuplicateObjects(250, True)
+                    ctpDuplicateShapesPressed = True
                 Catch ex As Exception
                     Try
                         newLogWriter.writeEntry(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message, ex.StackTrace)
@@ -859,6 +862,7 @@ Public NotInheritable Class ThisAddIn
             Finally
                 Try
                     ctpSymbols = createCtpSymbols(250, True)
+                    ctpSymbolsPressed = True
                 Catch ex As Exception
                     Try
                         newLogWriter.writeEntry(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message, ex.StackTrace)

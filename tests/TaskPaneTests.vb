@@ -142,6 +142,13 @@ Public Class TaskPaneTests
         Assert.False(first.Visible)
         Assert.NotSame(first, Host.AddIn.ctpDuplicateShapes)
         Assert.True(Host.AddIn.ctpDuplicateShapes.Visible)
+        Assert.True(Pressed("duplicateShapes"))
+        ' A second window change rebuilds it again.
+        Dim second = Host.AddIn.ctpDuplicateShapes
+        NewSlide()
+        Assert.NotSame(second, Host.AddIn.ctpDuplicateShapes)
+        Assert.True(Host.AddIn.ctpDuplicateShapes.Visible)
+        Assert.True(Pressed("duplicateShapes"))
         Host.AddIn.ctpDuplicateShapes.Visible = False
         Assert.False(Pressed("duplicateShapes"))
     End Sub
