@@ -171,6 +171,10 @@ Public Class ShapeJobsTests
         box.TextFrame.TextRange.Text = "Some text"
         Dim shape = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 100, 200, 50)
         shape.TextFrame.TextRange.Text = "More text"
+        ' A text box and a rectangle together are of mixed type: neither is formatted.
+        slide.Shapes.Range({box.Name, shape.Name}).Select()
+        Host.Session.Click("textFormatter")
+        Assert.Equal({"Arial", "Arial"}, {box.TextFrame.TextRange.Font.Name, shape.TextFrame.TextRange.Font.Name})
         box.Select()
         Host.Session.Click("textFormatter")
         Dim style As PowerPoint.TextStyle = slide.Design.SlideMaster.TextStyles(PowerPoint.PpTextStyleType.ppBodyStyle)
@@ -218,10 +222,10 @@ Public Class ShapeJobsTests
         slide.Shapes.Range({2}).Select()
         Host.Session.Click("lUk")
         Assert.Equal({Lang.msoLanguageIDEnglishUS, Lang.msoLanguageIDEnglishUK, Lang.msoLanguageIDEnglishUK}, {a, b, c}.Select(Function(s) s.TextFrame.TextRange.LanguageID).ToArray())
-        a.TextFrame.TextRange.Text = "Hallo"
-        a.TextFrame.TextRange.Characters(1, 2).Select()
-        Host.Session.Click("lDe")
-        Assert.Equal(Lang.msoLanguageIDGerman, a.TextFrame.TextRange.LanguageID)
+        a.TextFrame.TextRange.Text = "Hallo Welt"
+        a.TextFrame.TextRange.Characters(1, 5).Select()
+        Host.Session.Click("lAt")
+        Assert.Equal({Lang.msoLanguageIDGermanAustria, Lang.msoLanguageIDEnglishUS}, {a.TextFrame.TextRange.Characters(1, 5).LanguageID, a.TextFrame.TextRange.Characters(6).LanguageID})
     End Sub
 
     <Fact>

@@ -46,6 +46,7 @@ Namespace Microsoft.Office.Core
     End Enum
 
     Public Enum MsoLanguageID
+        msoLanguageIDMixed = -2
         msoLanguageIDEnglishUS = 1033
         msoLanguageIDGerman = 1031
         msoLanguageIDFrench = 1036

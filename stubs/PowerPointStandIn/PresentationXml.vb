@@ -72,6 +72,9 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Dim text As XElement = Element("text", s.TextFrame)
             text.SetAttributeValue("language", s.TextFrame.LanguageID.ToString())
             text.Add(New XElement("value", s.TextFrame.Text), Element("font", s.TextFrame.Font), Element("color", s.TextFrame.Font.Color), Element("paragraph", s.TextFrame.ParagraphFormat), Element("bullet", s.TextFrame.ParagraphFormat.Bullet))
+            For i As Integer = 0 To s.TextFrame.Text.Length - 1
+                If s.TextFrame.FontNames(i) IsNot Nothing OrElse s.TextFrame.Languages(i) <> 0 Then text.Add(New XElement("own", New XAttribute("at", i), New XAttribute("font", If(s.TextFrame.FontNames(i), "")), New XAttribute("language", s.TextFrame.Languages(i).ToString())))
+            Next
             x.Add(text)
             x.Add(s.GroupItems.List.Select(Function(g) Write(g)))
             Return x
@@ -88,6 +91,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
                 ReadProps(s.TextFrame, text)
                 If text.@language IsNot Nothing Then s.TextFrame.LanguageID = CType([Enum].Parse(GetType(MsoLanguageID), text.@language), MsoLanguageID)
                 s.TextFrame.Text = If(text.Element("value")?.Value, "")
+                For Each own As XElement In text.Elements("own")
+                    s.TextFrame.FontNames(CInt(own.@at)) = If(own.@font = "", Nothing, own.@font)
+                    s.TextFrame.Languages(CInt(own.@at)) = CType([Enum].Parse(GetType(MsoLanguageID), own.@language), MsoLanguageID)
+                Next
                 ReadProps(s.TextFrame.Font, text.Element("font"))
                 ReadProps(s.TextFrame.Font.Color, text.Element("color"))
                 ReadProps(s.TextFrame.ParagraphFormat, text.Element("paragraph"))

@@ -284,7 +284,10 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Property
     End Class
 
-    ''' <summary>Several shapes at once; reading gives the first shape's value, writing sets all.</summary>
+    ''' <summary>
+    ''' Several shapes at once; reading a kind (Type, AutoShapeType, HasTextFrame, HasChart) gives the
+    ''' value the shapes share, else the mixed value, other reads the first shape's; writing sets all.
+    ''' </summary>
     Public Class ShapeRange
         Inherits OneBasedList(Of Shape)
 
@@ -304,6 +307,11 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Get
         End Property
 
+        Private Function Common(Of T)(ByVal value As Func(Of Shape, T), ByVal mixed As T) As T
+            Dim values As List(Of T) = List.Select(value).Distinct().ToList()
+            Return If(values.Count = 1, values(0), mixed)
+        End Function
+
         Public Property Name() As String
             Get
                 Return First.Name
@@ -319,12 +327,12 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Property
         Public ReadOnly Property Type() As MsoShapeType
             Get
-                Return First.Type
+                Return Common(Function(s) s.Type, MsoShapeType.msoShapeTypeMixed)
             End Get
         End Property
         Public Property AutoShapeType() As MsoAutoShapeType
             Get
-                Return First.AutoShapeType
+                Return Common(Function(s) s.AutoShapeType, MsoAutoShapeType.msoShapeMixed)
             End Get
             Set(ByVal value As MsoAutoShapeType)
                 List.ForEach(Sub(s) s.AutoShapeType = value)
@@ -377,12 +385,12 @@ Namespace Microsoft.Office.Interop.PowerPoint
         End Property
         Public ReadOnly Property HasTextFrame() As MsoTriState
             Get
-                Return First.HasTextFrame
+                Return Common(Function(s) s.HasTextFrame, MsoTriState.msoTriStateMixed)
             End Get
         End Property
         Public ReadOnly Property HasChart() As MsoTriState
             Get
-                Return First.HasChart
+                Return Common(Function(s) s.HasChart, MsoTriState.msoTriStateMixed)
             End Get
         End Property
         Public ReadOnly Property Adjustments() As Adjustments
