@@ -184,6 +184,7 @@ Namespace Microsoft.Office.Interop.PowerPoint
             End Set
         End Property
 
+        ''' <summary>Keeps the range (as long as it is used) to follow this frame's edits.</summary>
         Friend Sub Follow(ByVal range As TextRange)
             ranges.RemoveAll(Function(r) Not r.IsAlive)
             ranges.Add(New WeakReference(range))
