@@ -98,8 +98,10 @@ Namespace PowerPointStandIn
             session.AddIn = CType(Activator.CreateInstance(addInType, session.Factory, New ServiceProvider(session.Application)), AddInBase)
             session.AddIn.Load()
             session.Ribbon = session.AddIn.RibbonExtensibility
-            If session.Ribbon IsNot Nothing Then
-                session.CustomUI = XDocument.Parse(CType(session.Ribbon, IRibbonExtensibility).GetCustomUI("Microsoft.PowerPoint.Presentation"))
+            Dim xml As String = CType(session.Ribbon, IRibbonExtensibility)?.GetCustomUI("Microsoft.PowerPoint.Presentation")
+            ' Office takes an empty custom UI as none.
+            If xml <> "" Then
+                session.CustomUI = XDocument.Parse(xml)
                 Dim onLoad As String = session.CustomUI.Root.@onLoad
                 If onLoad IsNot Nothing Then session.Call(onLoad, session.RibbonUI)
             End If
