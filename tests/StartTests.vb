@@ -18,6 +18,8 @@ Public Class StartTests
         Assert.True(IO.File.Exists(IO.Path.Combine(temp, "qs.log")))
         Assert.Equal("Ribbon_Load", s.CustomUI.Root.@onLoad)
         Assert.NotNull(addIn.myRibbon.ribbon)
+        ' The add-in's UI language is the one the host started in; Know-how shows in German only.
+        Assert.Equal(Globalization.CultureInfo.InstalledUICulture.TwoLetterISOLanguageName = "de", CBool(s.Get("knowHow", "getVisible")))
     End Sub
 
     ''' <summary>

@@ -81,11 +81,15 @@ Namespace Microsoft.Office.Core
         Function GetCustomUI(ByVal RibbonID As String) As String
     End Interface
 
-    ''' <summary>The UI language the host runs in (the current UI culture).</summary>
+    ''' <summary>
+    ''' The UI language the host runs in: the UI culture it started with, taken once (English for the
+    ''' invariant culture, which is no language).
+    ''' </summary>
     Public Class LanguageSettings
+        Private ReadOnly started As System.Globalization.CultureInfo = System.Globalization.CultureInfo.CurrentUICulture
         Public ReadOnly Property LanguageID(ByVal Id As MsoAppLanguageID) As Integer
             Get
-                Return System.Globalization.CultureInfo.CurrentUICulture.LCID
+                Return If(started.Equals(System.Globalization.CultureInfo.InvariantCulture), MsoLanguageID.msoLanguageIDEnglishUS, started.LCID)
             End Get
         End Property
     End Class
