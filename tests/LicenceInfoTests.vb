@@ -89,7 +89,7 @@ Public Class LicenceInfoTests
         Assert.Matches("^http://127\.0\.0\.1:\d+/download/FenneRix-" & newer & "\.zip$", address)
         Dim seen As List(Of String) = UpdateTo(own.Major & "." & own.Minor & "." & own.Build, address)
         Assert.Null(address)
-        Assert.Contains(seen, Function(t) t.Contains(FenneRix.My.Resources.msgNoUpdates))
+        Assert.Contains("FenneRix: " & FenneRix.My.Resources.msgNoUpdates, seen)
     End Sub
 
     <Fact>

@@ -7,6 +7,12 @@ Namespace PowerPointStandIn
     Public Module Program
         <STAThread()> _
         Public Sub Main()
+            ' Under PowerPoint no managed program starts the process: the add-in runs in a second
+            ' domain, set up like this one, where Assembly.GetEntryAssembly() is Nothing.
+            If Assembly.GetEntryAssembly() IsNot Nothing Then
+                AppDomain.CreateDomain("PowerPoint", Nothing, AppDomain.CurrentDomain.SetupInformation).DoCallBack(AddressOf Main)
+                Return
+            End If
             Application.EnableVisualStyles()
             ' Not PowerPoint's part: the vendor servers' stand-ins, at the addresses the host's configuration gives.
             Dim vendorServers As List(Of StandInServer) = StandInServer.StartFromConfiguration()
