@@ -44,6 +44,9 @@ Namespace PowerPointStandIn
 
         Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
             session.Shutdown()
+            ' The add-in's closed dialogs, owned by this window, are finalized while it still stands.
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
             MyBase.OnFormClosed(e)
         End Sub
 
