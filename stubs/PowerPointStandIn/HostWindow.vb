@@ -81,6 +81,7 @@ Namespace PowerPointStandIn
                 MessageBox.Show(Me, ex.InnerException?.Message & ex.Message, "Stand-in host")
             End Try
             RefreshDocument()
+            RefreshRibbon()
         End Sub
 
         ''' <summary>Tabs and groups become tab pages and tool strips; menus become drop-downs.</summary>
