@@ -7,6 +7,12 @@ Namespace PowerPointStandIn
     Public Module Program
         <STAThread()> _
         Public Sub Main()
+            ' Under PowerPoint no managed program starts the process: the add-in runs in a second
+            ' domain, set up like this one, where Assembly.GetEntryAssembly() is Nothing.
+            If Assembly.GetEntryAssembly() IsNot Nothing Then
+                AppDomain.CreateDomain("PowerPoint", Nothing, AppDomain.CurrentDomain.SetupInformation).DoCallBack(AddressOf Main)
+                Return
+            End If
             Application.EnableVisualStyles()
             ' Not PowerPoint's part: the vendor servers' stand-ins, at the addresses the host's configuration gives.
             Dim vendorServers As List(Of StandInServer) = StandInServer.StartFromConfiguration()
@@ -98,8 +104,10 @@ Namespace PowerPointStandIn
             session.AddIn = CType(Activator.CreateInstance(addInType, session.Factory, New ServiceProvider(session.Application)), AddInBase)
             session.AddIn.Load()
             session.Ribbon = session.AddIn.RibbonExtensibility
-            If session.Ribbon IsNot Nothing Then
-                session.CustomUI = XDocument.Parse(CType(session.Ribbon, IRibbonExtensibility).GetCustomUI("Microsoft.PowerPoint.Presentation"))
+            Dim xml As String = CType(session.Ribbon, IRibbonExtensibility)?.GetCustomUI("Microsoft.PowerPoint.Presentation")
+            ' Office takes an empty custom UI as none.
+            If xml <> "" Then
+                session.CustomUI = XDocument.Parse(xml)
                 Dim onLoad As String = session.CustomUI.Root.@onLoad
                 If onLoad IsNot Nothing Then session.Call(onLoad, session.RibbonUI)
             End If

@@ -44,6 +44,9 @@ Namespace PowerPointStandIn
 
         Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
             session.Shutdown()
+            ' The add-in's closed dialogs, owned by this window, are finalized while it still stands.
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
             MyBase.OnFormClosed(e)
         End Sub
 
@@ -78,6 +81,7 @@ Namespace PowerPointStandIn
                 MessageBox.Show(Me, ex.InnerException?.Message & ex.Message, "Stand-in host")
             End Try
             RefreshDocument()
+            RefreshRibbon()
         End Sub
 
         ''' <summary>Tabs and groups become tab pages and tool strips; menus become drop-downs.</summary>
