@@ -168,18 +168,23 @@ Public Class ShapeJobsTests
     Public Sub TextFormatterAppliesTheMastersBodyStyle()
         Dim slide As PowerPoint.Slide = Blank()
         Dim box = slide.Shapes.AddTextbox(1, 0, 0, 200, 50)
-        box.TextFrame.TextRange.Text = "Some text"
+        box.TextFrame.TextRange.Text = "Erste Zeile" & vbCr & "zweite Zeile"
         Dim shape = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 100, 200, 50)
         shape.TextFrame.TextRange.Text = "More text"
         ' A text box and a rectangle together are of mixed type: neither is formatted.
         slide.Shapes.Range({box.Name, shape.Name}).Select()
         Host.Session.Click("textFormatter")
         Assert.Equal({"Arial", "Arial"}, {box.TextFrame.TextRange.Font.Name, shape.TextFrame.TextRange.Font.Name})
+        ' Each paragraph but the last holds its paragraph mark, so the whole text takes one font.
+        With box.TextFrame.TextRange.Font
+            .Name = "Comic Sans MS" : .Size = 33 : .Bold = Office.MsoTriState.msoTrue
+        End With
         box.Select()
         Host.Session.Click("textFormatter")
         Dim style As PowerPoint.TextStyle = slide.Design.SlideMaster.TextStyles(PowerPoint.PpTextStyleType.ppBodyStyle)
         Assert.Equal({"Verdana", "20", "5", "2", "3"}, {box.TextFrame.TextRange.Font.Name, CStr(box.TextFrame.TextRange.Font.Size), CStr(box.TextFrame.MarginLeft), CStr(box.TextFrame.MarginTop), CStr(box.TextFrame.VerticalAnchor)})
         Assert.Equal(style.Levels(1).ParagraphFormat.SpaceBefore, box.TextFrame.TextRange.ParagraphFormat.SpaceBefore)
+        Assert.Equal(Office.MsoTriState.msoFalse, box.TextFrame.TextRange.Font.Bold)
         shape.TextFrame.TextRange.Characters(1, 4).Select()
         Host.Session.Click("textFormatterD")
         Assert.Equal("Verdana", shape.TextFrame.TextRange.Font.Name)

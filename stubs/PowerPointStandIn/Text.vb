@@ -354,6 +354,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
             Next
             Dim count As Integer = Math.Max(Length, 1)
             Dim textLength As Integer = String.Join(ChrW(13), parts.Skip(Start - 1).Take(count)).Length
+            ' Each paragraph but the last holds the mark that ends it.
+            If Start - 1 + count < parts.Length Then textLength += 1
             Return New TextRange(Frame, rangeStart + offset, textLength)
         End Function
 
