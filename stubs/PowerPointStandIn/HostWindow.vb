@@ -145,6 +145,7 @@ Namespace PowerPointStandIn
                                                                  Dim sub1 As ToolStripItem = BuildItem(child, True)
                                                                  If sub1 IsNot Nothing Then menu.DropDownItems.Add(sub1)
                                                              Next
+                                                             RefreshRibbon()
                                                          Catch ex As Exception
                                                          End Try
                                                      End Sub
@@ -174,7 +175,7 @@ Namespace PowerPointStandIn
                     If element.@getLabel IsNot Nothing Then pair.Value.Text = Label(element)
                     If element.@getEnabled IsNot Nothing Then pair.Value.Enabled = CBool(session.Get(pair.Key, "getEnabled"))
                     If element.@getVisible IsNot Nothing Then pair.Value.Visible = CBool(session.Get(pair.Key, "getVisible"))
-                    If element.@getPressed IsNot Nothing AndAlso TypeOf pair.Value Is ToolStripButton Then CType(pair.Value, ToolStripButton).Checked = CBool(session.Get(pair.Key, "getPressed"))
+                    If element.@getPressed IsNot Nothing AndAlso (TypeOf pair.Value Is ToolStripButton OrElse TypeOf pair.Value Is ToolStripMenuItem) Then CallByName(pair.Value, "Checked", CallType.Let, CBool(session.Get(pair.Key, "getPressed")))
                 Catch ex As Exception
                 End Try
             Next
