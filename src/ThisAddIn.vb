@@ -322,12 +322,13 @@ Public NotInheritable Class ThisAddIn
 
                                     'Get actual version from XML
                                     Dim myVersion() As String = selectedNode.SelectSingleNode("actualVersion").InnerText.Split(".")
-                                    ' The version text is split on '.'. The three parts become
-                                    ' major, minor and build for the Version comparison.
+                                    ' The version text is split on '.'. The parts become major,
+                                    ' minor and build for the Version comparison; a missing build
+                                    ' counts as 0.
                                     If myVersion.Length > 1 Then
 
                                         'Compare with actual version
-                                        Dim systemVersion As New Version(myVersion(0), myVersion(1), myVersion(2))
+                                        Dim systemVersion As New Version(myVersion(0), myVersion(1), If(myVersion.Length > 2, myVersion(2), "0"))
                                         ' The update dialog opens only when the published version
                                         ' is strictly newer than the running assembly.
                                         If systemVersion > My.Application.Info.Version Then
@@ -1155,12 +1156,13 @@ Public NotInheritable Class ThisAddIn
     End Function
 
     ''' <summary>
-    ''' This only hides the pane. It stays in CustomTaskPanes, and the caller's variable keeps
+    ''' This hides the pane and removes it from CustomTaskPanes. The caller's variable keeps
     ''' pointing at it.
     ''' </summary>
     Public Sub removeCtp(ByVal ctp As Microsoft.Office.Tools.CustomTaskPane)
         Try
             ctp.Visible = False
+            Me.CustomTaskPanes.Remove(ctp)
             ctp = Nothing
         Catch ex As Exception
             Try
