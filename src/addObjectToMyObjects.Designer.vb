@@ -86,7 +86,7 @@ Partial Class addObjectToMyObjects
         '
         'addObjectToMyObjects
         '
-        Me.AcceptButton = Me.btnCancel
+        Me.AcceptButton = Me.btnTakeUp
         resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.btnCancel
