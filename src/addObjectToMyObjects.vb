@@ -162,7 +162,7 @@ Public Class addObjectToMyObjects
 
                             ' Without a qs:objects node, no entry is recorded, but the
                             ' presentation and XML are still saved.
-                            myObjects = mXmlMyObjects.SelectSingleNode("*//qs:objects", mNspmgr)
+                            myObjects = mXmlMyObjects.SelectSingleNode(queryStart & "/qs:objects", mNspmgr)
                             If Not myObjects Is Nothing Then
                                 Dim newObject As XmlNode = mXmlMyObjects.CreateNode(Xml.XmlNodeType.Element, "qs:object", mNameSpaceUri)
 
@@ -209,6 +209,7 @@ Public Class addObjectToMyObjects
             End If
 
         Catch ex As Exception
+            System.Windows.Forms.MessageBox.Show(ex.Message)
         Finally
             ' This runs on success and on failure alike: the menu is refreshed, the library
             ' presentation is closed, and the dialog closes.
@@ -274,7 +275,7 @@ Public Class addObjectToMyObjects
                     objCategory.AppendChild(objCapt2)
                     objCategory.AppendChild(objToolTip)
 
-                    Dim objCategories As XmlNode = mXmlMyObjects.SelectSingleNode("*//qs:categories", mNspmgr)
+                    Dim objCategories As XmlNode = mXmlMyObjects.SelectSingleNode(queryStart & "/qs:categories", mNspmgr)
                     objCategories.AppendChild(objCategory)
                     ' A new category is written to disk at once, so it remains even if the dialog
                     ' is cancelled.
