@@ -27,7 +27,7 @@ Partial Public Class agendaSlides
         Dim objShpTime, objShpItem, objShpResp, objShpLocId, objShpOvTime, objShpThema, objShpPerson, objShpLocation As Microsoft.Office.Interop.PowerPoint.Shape
         Dim objShpMarks, objShpMark, objShpRespMark, objShpLocMark As Microsoft.Office.Interop.PowerPoint.Shape
         Dim sr As Microsoft.Office.Interop.PowerPoint.ShapeRange
-        Dim maxItemHeight As Integer
+        Dim maxItemHeight As Single
         Dim tmpShp As Microsoft.Office.Interop.PowerPoint.Shape
         Dim newslide As Microsoft.Office.Interop.PowerPoint.Slide
         Dim itemStart As Integer
@@ -517,10 +517,8 @@ Partial Public Class agendaSlides
                 If chkTime.Checked = True And chkLocation.Checked = True And chkResponsible.Checked = True Then
                     For ir = itemCount - 1 To newslide.Shapes.Count
                         If newslide.Shapes(ir).Height > maxItemHeight Then
-                            ' maxItemHeight is an Integer, so each height is rounded to a whole
-                            ' point when assigned: 20.6 becomes 21 and 20.5 becomes 20. Shapes are
-                            ' then compared against this rounded value, so with a maximum of 20 a
-                            ' shape of 20.4 is set to 20.
+                            ' maxItemHeight is a Single, so each height is kept as it is when
+                            ' assigned, and shapes are compared against the exact tallest height.
                             maxItemHeight = newslide.Shapes(ir).Height
                         End If
                     Next ir
