@@ -354,6 +354,7 @@ Partial Public Class agendaSlides
         ' entry. The next call then inserts at the same place.
         slide1.Delete()
         mSlidePosition = mSlidePosition - 1
+        myTemplStrPresentation.Close()
 
     End Sub
 
@@ -413,9 +414,11 @@ Partial Public Class agendaSlides
                     updateAgendaSlide((orderArray(itemCounter)))
                 End If
             Next
+            myTemplStrPresentation.Close()
 
         Catch myException As System.Exception
-            ' Any failure ends the handler without a message.
+            ' Any failure shows its message and ends the handler.
+            System.Windows.Forms.MessageBox.Show(myException.Message)
             Exit Sub
         Finally
             ' The dialog closes whether the update succeeded or failed.
