@@ -861,7 +861,7 @@ Partial Public Class agendaSlides
                                     ' slide. With the topic slide at 5 and two linked slide IDs,
                                     ' they go to 6 and 7 and mSlidePosition becomes 7. The next
                                     ' topic slide is then inserted after them.
-                                    newSlidePositionnr = tempSlide.SlideNumber
+                                    newSlidePositionnr = tempSlide.SlideIndex
 
                                     xmlNamespaceMgr.AddNamespace("qs", My.Settings.agendaSlidePositionNamespaceUrn)
                                     ' The slide-position data is read from the presentation
@@ -909,7 +909,7 @@ Partial Public Class agendaSlides
                                             System.Windows.Forms.Application.DoEvents()
                                             pptRange = tempSlide.Shapes.Paste()
                                             System.Windows.Forms.Application.DoEvents()
-                                            pptRange.Left = shpTime.Left
+                                            pptRange.Left = shpTimeMarker.Left
                                             pptRange.Top = shapeTop
 
                                             var = Split(TaskTreeNode2.Tag, "&&&")
