@@ -17,9 +17,9 @@ Partial Public Class agendaSlides
             SaveFileDialog1.FileName = ""
             SaveFileDialog1.ShowDialog()
             If SaveFileDialog1.FileName > "" Then
-                ' The full chosen file path is stored, and it becomes the dialog's initial
+                ' The folder of the chosen file is stored, and it becomes the dialog's initial
                 ' directory next time.
-                My.Settings.agendaDirectory = SaveFileDialog1.FileName
+                My.Settings.agendaDirectory = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
                 My.Settings.Save()
                 saveAgenda(SaveFileDialog1.FileName)
             End If
@@ -121,8 +121,9 @@ Partial Public Class agendaSlides
             xmlDoc.Save(fileName)
             TreeView2.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.ProductName)
             Try
-                ' Save errors are only logged. The user sees no message from this method.
+                ' Save errors are shown to the user and logged.
                 Globals.ThisAddIn.newLogWriter.writeEntry(MethodInfo.GetCurrentMethod().Name, ex.Message, ex.StackTrace)
             Catch exc As Exception
             End Try
@@ -191,9 +192,10 @@ Partial Public Class agendaSlides
         Dim timeArrStart As String
         If chkTime.Checked And txtStart.Text <> Nothing Then
 
-            ' txtStart must hold text CDate can parse, or this handler throws. Nothing here
-            ' catches it.
-            Dim dateStart As Date = CDate(txtStart.Text)
+            ' If txtStart holds text that cannot be parsed, dateStart keeps its default value;
+            ' it is set again below in either case.
+            Dim dateStart As Date
+            Date.TryParse(txtStart.Text, dateStart)
             With txtStart
 
                 If chTextStart = False Then
@@ -288,10 +290,9 @@ Partial Public Class agendaSlides
         Dim timeArrDuration As Int64 = 0
         Dim timeArrDurationF As Int64 = 0
         Dim valueDurationF As Int64 = 0
-        If chTextDuration = False Then
+        If chTextDuration = False AndAlso TreeView2.SelectedNode IsNot Nothing Then
             For Each checkNoder As TreeNode In TreeView2.Nodes
-                ' This needs a selected node. With none, SelectedNode is Nothing and the handler
-                ' throws.
+                ' This needs a selected node. With none, no item is recalculated.
                 If TreeView2.SelectedNode.Index = checkNoder.Index Then
 
                     timeArr = Split(checkNoder.Tag, "&&&")
@@ -336,7 +337,7 @@ Partial Public Class agendaSlides
         End If
 
 
-        If chTextDuration = True Then
+        If chTextDuration = True AndAlso TreeView2.SelectedNode IsNot Nothing Then
             timeArrDuration = Convert.ToInt64(nudDuration.Value)
 
             For Each checkNoder As TreeNode In TreeView2.Nodes
@@ -356,7 +357,7 @@ Partial Public Class agendaSlides
                         checkNoder.Tag = timeArrSel(0) & "&&&" & tempEnd & "&&&" & timeArrSel(2) & "&&&" & timeArrSel(3) & "&&&" & timeArrSel(4) & "&&&" & timeArrSel(5)
                     End If
                     writeAgendaNodeText(checkNoder, chkTime.Checked, chkResponsible.Checked, chkLocation.Checked)
-                ElseIf checkNoder.Index > 0 Then
+                ElseIf TreeView2.SelectedNode.Index < checkNoder.Index Then
                     timeArr = Split(checkNoder.Tag, "&&&")
 
                     tempStart = tempEnd
