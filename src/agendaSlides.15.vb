@@ -72,8 +72,8 @@ Partial Public Class agendaSlides
                     ' In 12-hour mode the Tag times are turned into 24-hour text first, because
                     ' durationFormat runs CInt on the parts around ":".
                     If rdo12h.Checked = True Then
-                        ArTimeValues(0) = ConvertDateTimeToCulture(ArTimeValues(0), "en", "de")
-                        ArTimeValues(1) = ConvertDateTimeToCulture(ArTimeValues(1), "en", "de")
+                        ArTimeValues(0) = ConvertTagTimeToDe(ArTimeValues(0))
+                        ArTimeValues(1) = ConvertTagTimeToDe(ArTimeValues(1))
                     End If
 
                     'Start Strings zu Integer umwandeln und Dauer ermitteln - timeDauer mit string gefüllt
@@ -91,7 +91,7 @@ Partial Public Class agendaSlides
                         & ":" & Format((CInt(arTime(1)) + tempDuration) Mod 60, "00")
 
                     ' konvertieren
-                    If rdo12h.Checked = True Then tempEnd = ConvertDateTimeToCulture(tempEnd, "en", "de")
+                    If rdo12h.Checked = True Then tempEnd = ConvertTagTimeToDe(tempEnd)
 
 
                     ' A Tag has five or six fields, and a sixth field is carried over unchanged.
@@ -120,8 +120,8 @@ Partial Public Class agendaSlides
 
                     Dim ArTimeValues() As String = Split(nodeData.Tag, "&&&")
                     If rdo12h.Checked = True Then
-                        ArTimeValues(0) = ConvertDateTimeToCulture(ArTimeValues(0), "en", "de")
-                        ArTimeValues(1) = ConvertDateTimeToCulture(ArTimeValues(1), "en", "de")
+                        ArTimeValues(0) = ConvertTagTimeToDe(ArTimeValues(0))
+                        ArTimeValues(1) = ConvertTagTimeToDe(ArTimeValues(1))
                     End If
 
                     'Start Strings zu Integer umwandeln und Dauer ermitteln - timeDauer mit string gefüllt
@@ -138,7 +138,7 @@ Partial Public Class agendaSlides
                         & ":" & Format((CInt(arTime(1)) + tempDuration) Mod 60, "00")
 
                     ' konvertieren
-                    If rdo12h.Checked = True Then tempEnd = ConvertDateTimeToCulture(tempEnd, "en", "de")
+                    If rdo12h.Checked = True Then tempEnd = ConvertTagTimeToDe(tempEnd)
 
 
                     If ArTimeValues.Count = 5 Then
@@ -203,8 +203,8 @@ Partial Public Class agendaSlides
         ' Times are converted only when they are shown. Otherwise the Tag times are split as they
         ' are stored.
         If rdo12h.Checked = True And chkTime.Checked = True Then
-            dataItems(0) = ConvertDateTimeToCulture(dataItems(0), "en", "de")
-            dataItems(1) = ConvertDateTimeToCulture(dataItems(1), "en", "de")
+            dataItems(0) = ConvertTagTimeToDe(dataItems(0))
+            dataItems(1) = ConvertTagTimeToDe(dataItems(1))
         End If
 
         time1 = dataItems(0).Split(":")
@@ -296,30 +296,45 @@ Partial Public Class agendaSlides
 
         Dim InputCulture = New CultureInfo(NameInputCulture)
         Dim OutputCulture = CultureInfo.CreateSpecificCulture(NameOutputCulture)
-        System.Threading.Thread.CurrentThread.CurrentCulture = InputCulture
-        ' NoCurrentDateDefault gives the date part 1 January 0001 when only a time is given. Hours
-        ' above 23 cannot be parsed, which is why timeOverflow runs before this in
-        ' writeAgendaNodeText.
-        Dim date1 As DateTime = DateTime.Parse(sDateTime, InputCulture, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
+        Dim originalCulture As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            System.Threading.Thread.CurrentThread.CurrentCulture = InputCulture
+            ' NoCurrentDateDefault gives the date part 1 January 0001 when only a time is given. Hours
+            ' above 23 cannot be parsed, which is why timeOverflow runs before this in
+            ' writeAgendaNodeText.
+            Dim date1 As DateTime = DateTime.Parse(sDateTime, InputCulture, System.Globalization.DateTimeStyles.NoCurrentDateDefault)
 
-        ' The calling thread keeps this output culture as its CurrentCulture after the function
-        ' returns.
-        System.Threading.Thread.CurrentThread.CurrentCulture = OutputCulture
-
-
-        If NameOutputCulture = "en" Then
-            ' "hh" gives a 12-hour value without an AM/PM marker, so 14:30 becomes "02:30".
-            Return Format(date1, "hh:mm")
-
-        ElseIf NameOutputCulture = "de" Then
-            Return Format(date1, "HH:mm")
-
-        Else
-            Return Format(date1, "hh:mm")
-
-        End If
+            ' The output culture is current only while the result is formatted; the thread's
+            ' original culture is restored before the function returns.
+            System.Threading.Thread.CurrentThread.CurrentCulture = OutputCulture
 
 
+            If NameOutputCulture = "en" Then
+                ' "hh" gives a 12-hour value without an AM/PM marker, so 14:30 becomes "02:30".
+                Return Format(date1, "hh:mm")
+
+            ElseIf NameOutputCulture = "de" Then
+                Return Format(date1, "HH:mm")
+
+            Else
+                Return Format(date1, "hh:mm")
+
+            End If
+        Finally
+            System.Threading.Thread.CurrentThread.CurrentCulture = originalCulture
+        End Try
+
+
+    End Function
+
+    ''' <summary>
+    ''' Converts a Tag time to 24-hour text. Hours above 23 are already in 24-hour form and are
+    ''' returned as they are, because they cannot be parsed.
+    ''' </summary>
+    Private Function ConvertTagTimeToDe(ByVal sTime As String) As String
+        Dim hour As Integer
+        If Integer.TryParse(Split(sTime, ":")(0).Trim, hour) AndAlso hour > 23 Then Return sTime
+        Return ConvertDateTimeToCulture(sTime, "en", "de")
     End Function
 
 
