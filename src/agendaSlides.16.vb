@@ -12,10 +12,11 @@ Partial Public Class agendaSlides
     Private Sub writeAgendaCustomXml()
         Try
             Dim pres As PowerPoint.Presentation = Globals.ThisAddIn.Application.ActivePresentation
-            'remove old edit options
+            'find old edit options
+            Dim oldAgendaPart As CustomXMLPart = Nothing
             For Each custXML As CustomXMLPart In pres.CustomXMLParts
                 If custXML.NamespaceURI = My.Settings.agendaNamespaceUrn Then
-                    custXML.Delete()
+                    oldAgendaPart = custXML
                     Exit For
                 End If
             Next
@@ -167,6 +168,10 @@ Partial Public Class agendaSlides
                 End If
             Next
             pres.CustomXMLParts.Add(agendaXMLUpdate.OuterXml)
+            'remove old edit options
+            If oldAgendaPart IsNot Nothing Then
+                oldAgendaPart.Delete()
+            End If
         Catch ex As Exception
             Try
                 ' A failure while logging is swallowed too, so this method never throws to its
