@@ -338,7 +338,8 @@ Partial Public Class agendaSlides
     End Sub
 
     Private Sub numberAllChapterNodes()
-        ' Chapters are lettered A to Z in tree order, so the 27th chapter onward gets no label.
+        ' Chapters are lettered A to Z in tree order, so the 27th chapter onward gets two
+        ' placeholder spaces instead of a label.
         ' When numbering is off, the two-character prefix is removed instead.
         Dim ch As Integer = Asc("A")
         For Each treeNode1 As TreeNode In TreeView1.Nodes
@@ -355,6 +356,10 @@ Partial Public Class agendaSlides
 
                     ch += 1
 
+                ElseIf Me.chkNumbering.Checked = True Then
+                    treeNode1.Text = "  " & treeNode1.Text
+                Else
+                    treeNode1.Text = treeNode1.Text.Substring(2)
                 End If
 
             End If
