@@ -102,7 +102,7 @@ Partial Public Class agendaSlides
             SaveFileDialog1.ShowDialog()
 
             If SaveFileDialog1.FileName > "" Then
-                My.Settings.agendaDirectory = SaveFileDialog1.InitialDirectory
+                My.Settings.agendaDirectory = System.IO.Path.GetDirectoryName(SaveFileDialog1.FileName)
                 My.Settings.Save()
                 saveOutline(SaveFileDialog1.FileName)
             End If
@@ -195,7 +195,8 @@ Partial Public Class agendaSlides
 
         Catch ex As Exception
 
-            ' Failures here are only logged, so the caller shows no message for them.
+            ' Failures here are shown to the user and logged.
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.ProductName)
             Try
                 Globals.ThisAddIn.newLogWriter.writeEntry(System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message, ex.StackTrace)
             Catch
@@ -247,12 +248,17 @@ Partial Public Class agendaSlides
     End Sub
 
     Private Sub btnCreateOutline_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreateOutline.Click
-        ' Any error is swallowed, and the dialog closes whether or not the slides were rebuilt.
+        ' Any error is shown and logged, and the dialog closes whether or not the slides were rebuilt.
         Try
             searchOutline()
             createOutlineSlides()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, My.Application.Info.ProductName)
+            Try
+                Globals.ThisAddIn.newLogWriter.writeEntry(System.Reflection.MethodBase.GetCurrentMethod.Name, ex.Message, ex.StackTrace)
+            Catch
 
+            End Try
         Finally
             Me.Close()
         End Try
