@@ -13,14 +13,15 @@ Partial Public Class agendaSlides
     ''' </summary>
     Private Sub writeOutlineCustomXml()
 
-        ' delete the existing outline Custom XML Part, if found
+        ' find the existing outline Custom XML Part, if any
         Dim cxmlPart As Office.CustomXMLPart
+        Dim oldOutlinePart As Office.CustomXMLPart = Nothing
         Dim myPresentation As PowerPoint.Presentation = Globals.ThisAddIn.Application.ActivePresentation
-        ' Only the first part with the outline namespace is deleted. Exit For also stops the loop
-        ' enumerating a collection it has just changed.
+        ' Only the first part with the outline namespace is replaced. It is deleted once the new
+        ' part is added, so a failure while building the new XML keeps the old one.
         For Each cxmlPart In myPresentation.CustomXMLParts
             If cxmlPart.NamespaceURI = My.Settings.outlineNamespaceUrn Then
-                cxmlPart.Delete()
+                oldOutlinePart = cxmlPart
                 Exit For
             End If
         Next
@@ -142,6 +143,7 @@ Partial Public Class agendaSlides
         Next
         'update the the xml part
         myPresentation.CustomXMLParts.Add(xmlRefresh.OuterXml)
+        If oldOutlinePart IsNot Nothing Then oldOutlinePart.Delete()
 
     End Sub
 
@@ -204,13 +206,13 @@ Partial Public Class agendaSlides
 
     Private Sub btnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdate.Click
 
+        Dim objPresCloseFlag As PowerPoint.Presentation = Nothing
+
         Try
             Dim myMasterPres As PowerPoint.Presentation _
             = Globals.ThisAddIn.Application.ActivePresentation
 
             Dim outlineTemplateSlide As PowerPoint.Slide = Nothing
-
-            Dim objPresCloseFlag As PowerPoint.Presentation = Nothing
 
             ' The template is opened read-only, not untitled and without a window, so it stays
             ' invisible to the user.
@@ -269,7 +271,9 @@ Partial Public Class agendaSlides
 
             Next
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         Finally
+            If objPresCloseFlag IsNot Nothing Then objPresCloseFlag.Close()
             Me.Close()
         End Try
 
