@@ -33,6 +33,7 @@ Partial Public Class agendaSlides
         ' The template deck is opened read-only and without a window. InsertFromFile later reads
         ' slides from its FullName, and styled shapes are copied out of it.
         pPresentation = Globals.ThisAddIn.Application.Presentations.Open(Globals.ThisAddIn.myHelpers.getApplicationPath & My.Resources.agendaLibraryPath & "\" & My.Resources.agendaTemplateName, MsoTriState.msoTrue, MsoTriState.msoFalse, MsoTriState.msoFalse)
+        Try
 
 
         '' Numerierung
@@ -526,7 +527,7 @@ Partial Public Class agendaSlides
                                 ' slides. For example, with the topic slide at 5 and two linked
                                 ' slides lying after it, they land at 6 and 7 and the next topic
                                 ' slide goes to 8.
-                                Dim iSavePosition As Integer = pActiveSlide.SlideNumber
+                                Dim iSavePosition As Integer = pActiveSlide.SlideIndex
 
                                 pNsManager.AddNamespace("qs", My.Settings.outlineSlidePositionNamespaceUrn)
 
@@ -725,7 +726,7 @@ Partial Public Class agendaSlides
                                     ' Same move as for chapters: the slides linked to this
                                     ' sub-chapter follow its topic slide, and mSlidePosition ends
                                     ' on the last of them.
-                                    iSavePosition = pActiveSlide.SlideNumber
+                                    iSavePosition = pActiveSlide.SlideIndex
 
                                     Dim pPart As CustomXMLPart = pCurrentPresentation.CustomXMLParts(My.Settings.outlineSlidePositionNamespaceUrn)
                                     pPart.NamespaceManager.AddNamespace("qs", My.Settings.outlineSlidePositionNamespaceUrn)
@@ -912,6 +913,9 @@ Partial Public Class agendaSlides
 
 
         Call Me.writeSlidePageNumber(slidesCountArray)
+        Finally
+            pPresentation.Close()
+        End Try
 
     End Sub
 
