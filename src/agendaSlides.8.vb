@@ -201,6 +201,7 @@ Partial Public Class agendaSlides
         Next
         myAgendaSlide.Delete()
         mSlidePosition = mSlidePosition - 1
+        agendaPresentation.Close()
 
     End Sub
 
@@ -517,6 +518,7 @@ Partial Public Class agendaSlides
             Catch myException As Exception
 
             End Try
+            Throw
         End Try
     End Sub
 End Class
