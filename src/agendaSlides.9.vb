@@ -119,7 +119,12 @@ Partial Public Class agendaSlides
             createAgendaSlides()
 
         Catch ex As Exception
+            Try
+                Globals.ThisAddIn.newLogWriter.writeEntry(Reflection.MethodBase.GetCurrentMethod().Name, ex.Message, ex.StackTrace)
+            Catch exlog As Exception
 
+            End Try
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' The dialog closes whether or not creation succeeded.
             Me.Close()
