@@ -86,7 +86,7 @@ Public Class info
 
                     Dim versionStrings() As String = updateNodes.SelectSingleNode("actualVersion").InnerText.Split(CChar("."))
                     If versionStrings.Length > 1 Then
-                        Dim uptoDateversion As New Version(CInt(versionStrings(0)), CInt(versionStrings(1)), CInt(versionStrings(2)))
+                        Dim uptoDateversion As New Version(CInt(versionStrings(0)), CInt(versionStrings(1)), If(versionStrings.Length > 2, CInt(versionStrings(2)), 0))
                         If uptoDateversion > My.Application.Info.Version Then
                             Dim updatefrm As New updateInfo(updateNodes.SelectSingleNode("url").InnerText)
                             updatefrm.ShowDialog()
