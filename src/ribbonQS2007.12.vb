@@ -52,9 +52,6 @@ Partial Public Class ribbonQS2007
             Case "harveyMinus", "harveyMinusD"
                 Return My.Resources.Resources.harveyMinusSupertip
 
-            Case "adjustArrow", "adjustArrowD"
-                Return My.Resources.Resources.adjustArrowSupertip
-
             Case "adjustCorner", "adjustCornerD"
                 Return My.Resources.Resources.adjustCornerSupertip
 
