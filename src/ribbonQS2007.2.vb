@@ -68,7 +68,8 @@ Partial Public Class ribbonQS2007
 
                 ' The previous position parts are deleted first, so the parts added below replace
                 ' the old results instead of sitting beside them.
-                For Each prt As Microsoft.Office.Core.CustomXMLPart In myCurrPresentation.CustomXMLParts
+                For idxPart As Integer = myCurrPresentation.CustomXMLParts.Count To 1 Step -1
+                    Dim prt As Microsoft.Office.Core.CustomXMLPart = myCurrPresentation.CustomXMLParts.Item(idxPart)
                     If prt.NamespaceURI = My.Settings.outlineSlidePositionNamespaceUrn Then
                         prt.Delete()
                     End If
@@ -185,7 +186,7 @@ Partial Public Class ribbonQS2007
                                     ' should be proceeding. Incrementing the section count
                                     ' is used to know when to stop looking.
 
-                                    intNextSlide = myCurrPresentation.Slides.Item(i).SlideNumber + 1
+                                    intNextSlide = i + 1
                                     intSectionCount += 1
                                     blnExistPosition = True
 
@@ -317,7 +318,7 @@ Partial Public Class ribbonQS2007
                                     ' Incrementing the section count helps 
                                     ' us to know when to stop looking.
 
-                                    intNextSlide = myCurrPresentation.Slides.Item(i).SlideNumber + 1
+                                    intNextSlide = i + 1
                                     intSectionCount += 1
                                     blnExistPosition = True
 
