@@ -135,7 +135,9 @@ Partial Public Class ribbonQS2007
 
             chosenImage = node.SelectSingleNode("qs:thumbNail", nspmgrObjects).InnerText
 
-            Return imageConverter.GetIPictureDispFromPicture(Drawing.Image.FromFile(Globals.ThisAddIn.myHelpers.getApplicationPath() & My.Resources.objectsLibraryPath & "\" & chosenImage))
+            Using thumbImage As Drawing.Image = Drawing.Image.FromFile(Globals.ThisAddIn.myHelpers.getApplicationPath() & My.Resources.objectsLibraryPath & "\" & chosenImage)
+                Return imageConverter.GetIPictureDispFromPicture(thumbImage)
+            End Using
         Catch ex As Exception
             ' Logging is itself guarded, so a failing log writer cannot raise an exception out of
             ' a ribbon callback. The item then shows no image.
@@ -239,6 +241,7 @@ Partial Public Class ribbonQS2007
 
                 ' open presentation as readonly.
                 oPPT = Globals.ThisAddIn.Application.Presentations.Open(presentationPath & "\" & presentationName, MsoTriState.msoTrue, MsoTriState.msoFalse, MsoTriState.msoFalse)
+                Try
 
                 ' Dimension for shape.
                 Dim selectedShape As Microsoft.Office.Interop.PowerPoint.Shape = Nothing
@@ -272,7 +275,9 @@ Partial Public Class ribbonQS2007
                     oPasted.Select(True)
                 End If
 
-                oPPT.Close()
+                Finally
+                    oPPT.Close()
+                End Try
             End If
         Catch ex As Exception
             Try
@@ -327,6 +332,7 @@ Partial Public Class ribbonQS2007
 
                 ' open presentation as readonly.
                 oPPT = Globals.ThisAddIn.Application.Presentations.Open(presentationPath & "\" & presentationName, MsoTriState.msoTrue, MsoTriState.msoFalse, MsoTriState.msoFalse)
+                Try
 
                 ' Dimension for shape.
                 Dim selectedShape As Microsoft.Office.Interop.PowerPoint.Shape = Nothing
@@ -351,7 +357,9 @@ Partial Public Class ribbonQS2007
                     oPasted.Select(True)
                 End If
 
-                oPPT.Close()
+                Finally
+                    oPPT.Close()
+                End Try
             End If
         Catch ex As Exception
             Try
@@ -396,7 +404,9 @@ Partial Public Class ribbonQS2007
 
             chosenImage = node.SelectSingleNode("qs:thumbNail", nspmgrObjects).InnerText
 
-            Return imageConverter.GetIPictureDispFromPicture(Drawing.Image.FromFile(System.Environment.GetFolderPath(System.Environment.SpecialFolder.CommonApplicationData) & "\" & corporateAlsaLinFolder & "\" & corporateObjectsFolder & "\" & chosenImage))
+            Using thumbImage As Drawing.Image = Drawing.Image.FromFile(System.Environment.GetFolderPath(System.Environment.SpecialFolder.CommonApplicationData) & "\" & corporateAlsaLinFolder & "\" & corporateObjectsFolder & "\" & chosenImage)
+                Return imageConverter.GetIPictureDispFromPicture(thumbImage)
+            End Using
         Catch ex As Exception
             Try
                 Globals.ThisAddIn.newLogWriter.writeEntry(System.Reflection.MethodBase.GetCurrentMethod().Name, ex.Message, ex.StackTrace)
