@@ -36,7 +36,9 @@ Partial Public Class ribbonQS2007
             ' Get the filename 
             Dim thumbNailFileName = selectedObjectNode.SelectSingleNode("qs:thumbNail", nspmgrObjects).InnerText
             ' Return the IPictureDisp
-            Return imageConverter.GetIPictureDispFromPicture(Image.FromFile(Globals.ThisAddIn.myHelpers.getApplicationPath() + My.Resources.textBoxesLibraryPath + "\" + thumbNailFileName))
+            Using thumbNail As Image = Image.FromFile(Globals.ThisAddIn.myHelpers.getApplicationPath() + My.Resources.textBoxesLibraryPath + "\" + thumbNailFileName)
+                Return imageConverter.GetIPictureDispFromPicture(thumbNail)
+            End Using
         Catch ex As Exception
             ' The inner Try keeps a failing log writer from raising out of the ribbon callback.
             Try
@@ -91,6 +93,7 @@ Partial Public Class ribbonQS2007
                 ' The library is opened read-only, as a named file and without a window, so the
                 ' user never sees it.
                 Dim myPresentation = Globals.ThisAddIn.Application.Presentations.Open(libraryPath + "\" + presentationName, Office.MsoTriState.msoTrue, Office.MsoTriState.msoFalse, Office.MsoTriState.msoFalse)
+                Try
                 For Each oldShape As PowerPoint.Shape In myPresentation.Slides(slideNo).Shapes
                     ' Skip the title of the source slide
                     If Not oldShape Is myPresentation.Slides(slideNo).Shapes.Title Then
@@ -104,8 +107,10 @@ Partial Public Class ribbonQS2007
                         System.Windows.Forms.Application.DoEvents()
                     End If
                 Next
+                Finally
                 ' close presentation
                 myPresentation.Close()
+                End Try
             End If
         Catch ex As Exception
             Try
@@ -262,7 +267,9 @@ Partial Public Class ribbonQS2007
             ' For saved objects the thumbnail path is relative to My Documents, not to the
             ' application library folder.
             Dim appPath As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments + "\" + thumbNailFileName
-            Return imageConverter.GetIPictureDispFromPicture(Image.FromFile(appPath))
+            Using thumbNail As Image = Image.FromFile(appPath)
+                Return imageConverter.GetIPictureDispFromPicture(thumbNail)
+            End Using
         Catch ex As Exception
             Try
                 Globals.ThisAddIn.newLogWriter.writeEntry(System.Reflection.MethodInfo.GetCurrentMethod.Name, ex.Message, ex.StackTrace)
@@ -343,6 +350,7 @@ Partial Public Class ribbonQS2007
                 ' We need to open the presentation here to get hold of the slideId to be able to get the shapeID later
                 Dim templatePath As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments
                 Dim myPresentation = Globals.ThisAddIn.Application.Presentations.Open(templatePath + "\" + presentationName, Office.MsoTriState.msoTrue, Office.MsoTriState.msoFalse, Office.MsoTriState.msoFalse)
+                Try
                 Dim targetSlide As PowerPoint.Slide = Globals.ThisAddIn.Application.ActiveWindow.View.Slide
                 ' Here slideNumber is passed to FindBySlideID, so it holds a SlideID rather than a
                 ' position. Unlike the text box library, every shape is copied, including the
@@ -356,8 +364,10 @@ Partial Public Class ribbonQS2007
                     ' pasted shape stays selected.
                     newShapeRange.Select(Office.MsoTriState.msoTrue)
                 Next
+                Finally
                 ' close presentation
                 myPresentation.Close()
+                End Try
             End If
         Catch ex As Exception
             Try
