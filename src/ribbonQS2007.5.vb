@@ -137,11 +137,11 @@ Partial Public Class ribbonQS2007
                     Else
                         thisSlide.CustomLayout = thisPres.SlideMaster.CustomLayouts(My.Settings.layoutTitleSubTitleOneContentIndex)
                     End If
+
+                    removeNonUsedLayouts(thisSlide.Design.SlideMaster)
                 Else
                     MsgBox(My.Resources.msgNoSlideSelectedError)
                 End If
-
-                removeNonUsedLayouts(thisSlide.Design.SlideMaster)
             Catch ex As Exception
                 Try
                     Globals.ThisAddIn.newLogWriter.writeEntry(Reflection.MethodBase.GetCurrentMethod().Name, ex.Message, ex.StackTrace)
