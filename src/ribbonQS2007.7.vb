@@ -186,8 +186,8 @@ Partial Public Class ribbonQS2007
                         condition = condition Or .AutoShapeType = MsoAutoShapeType.msoShapeDownArrow
                         condition = condition Or .AutoShapeType = MsoAutoShapeType.msoShapeLeftRightArrow
                         condition = condition Or .AutoShapeType = MsoAutoShapeType.msoShapeUpDownArrow
-                        ' Striped and notched right arrows pass this test but match no case in the
-                        ' Select below, so they keep their current adjustments.
+                        ' Striped and notched right arrows are handled together with the right
+                        ' arrows in the Select below.
                         condition = condition Or .AutoShapeType = MsoAutoShapeType.msoShapeStripedRightArrow
                         condition = condition Or .AutoShapeType = MsoAutoShapeType.msoShapeNotchedRightArrow
                         condition = condition Or .AutoShapeType = MsoAutoShapeType.msoShapePentagon
@@ -199,7 +199,7 @@ Partial Public Class ribbonQS2007
                         Dim h = myShape.Height
 
                         Select Case myShape.AutoShapeType
-                            Case MsoAutoShapeType.msoShapeRightArrow, MsoAutoShapeType.msoShapeLeftArrow
+                            Case MsoAutoShapeType.msoShapeRightArrow, MsoAutoShapeType.msoShapeLeftArrow, MsoAutoShapeType.msoShapeStripedRightArrow, MsoAutoShapeType.msoShapeNotchedRightArrow
                                 If w > h Then
                                     ' angles entries are strings converted to numbers, and angle *
                                     ' PI / 360 is half the angle in radians. The value is 0.5 /
@@ -213,7 +213,11 @@ Partial Public Class ribbonQS2007
                                     myShape.Adjustments.Item(2) = h / (2 * w * Math.Tan(CInt(angles(counterForArrows)) * Math.PI / 360.0))
                                 End If
                             Case MsoAutoShapeType.msoShapeLeftRightArrow
-                                myShape.Adjustments.Item(2) = 0.5 / Math.Tan(angles(counterForArrows) * Math.PI / 360.0)
+                                If w > h Then
+                                    myShape.Adjustments.Item(2) = 0.5 / Math.Tan(angles(counterForArrows) * Math.PI / 360.0)
+                                Else
+                                    myShape.Adjustments.Item(2) = h / (2 * w * Math.Tan(CInt(angles(counterForArrows)) * Math.PI / 360.0))
+                                End If
                             Case MsoAutoShapeType.msoShapeUpArrow, MsoAutoShapeType.msoShapeDownArrow
                                 If w < h Then
                                     myShape.Adjustments.Item(2) = 0.5 / Math.Tan(angles(counterForArrows) * Math.PI / 360.0)
@@ -224,7 +228,11 @@ Partial Public Class ribbonQS2007
                                     myShape.Adjustments.Item(2) = w / (2 * h * Math.Tan(CInt(angles(counterForArrows)) * Math.PI / 360.0))
                                 End If
                             Case MsoAutoShapeType.msoShapeUpDownArrow
-                                myShape.Adjustments.Item(2) = 0.5 / Math.Tan(angles(counterForArrows) * Math.PI / 360.0)
+                                If w < h Then
+                                    myShape.Adjustments.Item(2) = 0.5 / Math.Tan(angles(counterForArrows) * Math.PI / 360.0)
+                                Else
+                                    myShape.Adjustments.Item(2) = w / (2 * h * Math.Tan(CInt(angles(counterForArrows)) * Math.PI / 360.0))
+                                End If
                             Case MsoAutoShapeType.msoShapePentagon, MsoAutoShapeType.msoShapeChevron
                                 If w > h Then
                                     ' Pentagon and chevron keep their point angle in adjustment 1,
@@ -324,14 +332,13 @@ Partial Public Class ribbonQS2007
 
             Try
                 If s.Type = Microsoft.Office.Interop.PowerPoint.PpSelectionType.ppSelectionShapes Then
-                    ' ShapeRange.Type only equals one of these types when every selected shape has
-                    ' that type. A selection that mixes types reports a mixed type and matches
-                    ' neither branch, so nothing is formatted.
-                    If s.ShapeRange.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape Or s.ShapeRange.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox Or s.ShapeRange.Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
-                        For Each sh In s.ShapeRange
+                    ' Each selected shape is checked by its own type, so a selection that mixes
+                    ' types still formats every shape of these types.
+                    For Each sh In s.ShapeRange
+                        If sh.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape Or sh.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox Or sh.Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
                             formatTextbox(sh, Globals.ThisAddIn.Application.ActivePresentation)
-                        Next
-                    End If
+                        End If
+                    Next
                     If s.ShapeRange.Type = Microsoft.Office.Core.MsoShapeType.msoGroup Then
                         'グループ化両タグの選択は解除される。
                         For Each sh In s.ShapeRange.GroupItems
@@ -347,9 +354,8 @@ Partial Public Class ribbonQS2007
                     ' throws, and the Catch below logs it.
                     txtFrame = TryCast(s.TextRange.Parent, PowerPoint.TextFrame)
                     sh = TryCast(txtFrame.Parent, PowerPoint.Shape)
-                    ' Placeholders are accepted in the shape branch but not here, so a text cursor
-                    ' inside a placeholder leaves it unchanged.
-                    If sh.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape Or sh.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox Then
+                    ' Placeholders are accepted here as in the shape branch.
+                    If sh.Type = Microsoft.Office.Core.MsoShapeType.msoAutoShape Or sh.Type = Microsoft.Office.Core.MsoShapeType.msoTextBox Or sh.Type = Microsoft.Office.Core.MsoShapeType.msoPlaceholder Then
                         formatTextbox(sh, Globals.ThisAddIn.Application.ActivePresentation)
                     End If
                 End If

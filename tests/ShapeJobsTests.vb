@@ -171,10 +171,10 @@ Public Class ShapeJobsTests
         box.TextFrame.TextRange.Text = "Erste Zeile" & vbCr & "zweite Zeile"
         Dim shape = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 100, 200, 50)
         shape.TextFrame.TextRange.Text = "More text"
-        ' A text box and a rectangle together are of mixed type: neither is formatted.
+        ' A text box and a rectangle together are of mixed type: each is formatted by its own type.
         slide.Shapes.Range({box.Name, shape.Name}).Select()
         Host.Session.Click("textFormatter")
-        Assert.Equal({"Arial", "Arial"}, {box.TextFrame.TextRange.Font.Name, shape.TextFrame.TextRange.Font.Name})
+        Assert.Equal({"Verdana", "Verdana"}, {box.TextFrame.TextRange.Font.Name, shape.TextFrame.TextRange.Font.Name})
         ' Each paragraph but the last holds its paragraph mark, so the whole text takes one font.
         With box.TextFrame.TextRange.Font
             .Name = "Comic Sans MS" : .Size = 33 : .Bold = Office.MsoTriState.msoTrue
@@ -185,6 +185,7 @@ Public Class ShapeJobsTests
         Assert.Equal({"Verdana", "20", "5", "2", "3"}, {box.TextFrame.TextRange.Font.Name, CStr(box.TextFrame.TextRange.Font.Size), CStr(box.TextFrame.MarginLeft), CStr(box.TextFrame.MarginTop), CStr(box.TextFrame.VerticalAnchor)})
         Assert.Equal(style.Levels(1).ParagraphFormat.SpaceBefore, box.TextFrame.TextRange.ParagraphFormat.SpaceBefore)
         Assert.Equal(Office.MsoTriState.msoFalse, box.TextFrame.TextRange.Font.Bold)
+        shape.TextFrame.TextRange.Font.Name = "Arial"
         shape.TextFrame.TextRange.Characters(1, 4).Select()
         Host.Session.Click("textFormatterD")
         Assert.Equal("Verdana", shape.TextFrame.TextRange.Font.Name)
