@@ -100,6 +100,14 @@ Partial Public Class ribbonQS2007
                 sh.TextFrame.TextRange.LanguageID = languageID
             End If
 
+            If sh.HasTable = MsoTriState.msoTrue Then
+                For r As Integer = 1 To sh.Table.Rows.Count
+                    For col As Integer = 1 To sh.Table.Columns.Count
+                        sh.Table.Cell(r, col).Shape.TextFrame.TextRange.LanguageID = languageID
+                    Next
+                Next
+            End If
+
             ' A group has no text of its own, so its items are set one by one, and recursion
             ' reaches nested groups.
             If sh.Type = MsoShapeType.msoGroup Then

@@ -137,6 +137,8 @@ Namespace Microsoft.Office.Interop.PowerPoint
         Public Property Visible() As MsoTriState = MsoTriState.msoTrue
         Public Property HasChart() As MsoTriState = MsoTriState.msoFalse
         Public Property HasTextFrame() As MsoTriState = MsoTriState.msoTrue
+        Public Property HasTable() As MsoTriState = MsoTriState.msoFalse
+        Public Property Table() As Table
         Public Property LockAspectRatio() As MsoTriState = MsoTriState.msoFalse
         Public ReadOnly Property Adjustments() As New Adjustments
         Public ReadOnly Property PlaceholderFormat() As New PlaceholderFormat
@@ -180,6 +182,20 @@ Namespace Microsoft.Office.Interop.PowerPoint
             shapes.List.Remove(Me)
             If ZOrderCmd = MsoZOrderCmd.msoSendToBack Then shapes.List.Insert(0, Me) Else shapes.List.Add(Me)
         End Sub
+    End Class
+
+    ''' <summary>A table shape's grid of cells; each cell holds a shape with its text.</summary>
+    Public Class Table
+        Public ReadOnly Property Rows() As New OneBasedList(Of Cell())
+        Public ReadOnly Property Columns() As New OneBasedList(Of Integer)
+
+        Public Function Cell(ByVal Row As Integer, ByVal Column As Integer) As Cell
+            Return Rows.List(Row - 1)(Column - 1)
+        End Function
+    End Class
+
+    Public Class Cell
+        Public ReadOnly Property Shape() As New Shape
     End Class
 
     Public Class GroupShapes
