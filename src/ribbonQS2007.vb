@@ -195,6 +195,8 @@ Partial Public Class ribbonQS2007
             Dim fileXmlCorporatePictures As New IO.FileInfo(commonFilePathPics)
             If fileXmlCorporatePictures.Exists Then
                 xmlCorporatePictures.Load(fileXmlCorporatePictures.FullName)
+                nspmgrPictures = New XmlNamespaceManager(xmlCorporatePictures.NameTable)
+                nspmgrPictures.AddNamespace("qs", nameSpaceUri)
                 queryStringCategories = "*/qs:" & legacyCultureName & "/qs:categories/qs:category"
                 ' This uses nspmgrPictures to resolve the qs prefix, so it only selects nodes once
                 ' a prefix mapping exists there.
