@@ -30,7 +30,7 @@ Public Class addObjectToMyObjects
     ''' quote it doesn't contain. If it contains both, it is split at each single quote and joined
     ''' with concat, e.g. a'b"c becomes concat('a', "'", 'b"c').
     ''' </summary>
-    Private Shared Function toXPathLiteral(ByVal value As String) As String
+    Friend Shared Function toXPathLiteral(ByVal value As String) As String
         If value Is Nothing Then value = ""
         If Not value.Contains("'") Then Return "'" & value & "'"
         If Not value.Contains("""") Then Return """" & value & """"

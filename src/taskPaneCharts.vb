@@ -123,8 +123,16 @@ Public Class taskPaneCharts
             ' the root element.
             Dim queryStart As String = "*/qs:" & TwoLetterLangWin
             Dim xmlNodeList As XmlNodeList = xmlDocCharts.SelectNodes(queryStart & "/qs:objects/qs:object" & _
-                                                                      "[qs:category='" & category & "']", nspmgrCharts)
+                                                                      "[qs:category=" & addObjectToMyObjects.toXPathLiteral(category) & "]", nspmgrCharts)
             Dim i As Integer = 0
+            For j As Integer = panelCharts.Controls.Count - 1 To 0 Step -1
+                Dim ctl As Control = panelCharts.Controls(j)
+                If ctl IsNot picFrame Then
+                    Dim pb As PictureBox = TryCast(ctl, PictureBox)
+                    If pb IsNot Nothing AndAlso pb.Image IsNot Nothing Then pb.Image.Dispose()
+                    ctl.Dispose()
+                End If
+            Next
             ' Clearing also removes picFrame, which is added again below.
             panelCharts.Controls.Clear()
             For Each node As XmlNode In xmlNodeList
@@ -318,6 +326,7 @@ Public Class taskPaneCharts
                     ' Opened read-only, untitled and without a window, then closed after the copy.
                     Dim srcPresentation As PowerPoint.Presentation = Globals.ThisAddIn.Application.Presentations.Open( _
                         strApplicationPath & "\" & pptLoc, MsoTriState.msoTrue, MsoTriState.msoTrue, MsoTriState.msoFalse)
+                    Try
                     ' Every chart shape on the source slide is pasted, not only the first one.
                     For Each shp As PowerPoint.Shape In srcPresentation.Slides.Item(sldNr).Shapes
                         If shp.HasChart = MsoTriState.msoTrue Then
@@ -342,7 +351,9 @@ Public Class taskPaneCharts
                             End If
                         End If
                     Next
-                    srcPresentation.Close()
+                    Finally
+                        srcPresentation.Close()
+                    End Try
                 End If
             Catch ex As Exception
                 Try
