@@ -30,9 +30,9 @@ Public Class testSettings
       End If
       My.Settings.Save()
     Catch ex As Exception
-
+      MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
     Finally
-      ' Closes even when saving throws; the error is dropped.
+      ' Closes even when saving throws; the error is shown first.
       Me.Close()
     End Try
   End Sub
