@@ -181,7 +181,7 @@ Public Class slideBrowser
                 ' Subcategories are matched to a category by caption text across all merged
                 ' culture elements. A subcategory whose category caption equals this caption
                 ' appears under it.
-                Dim subCatNodes As XmlNodeList = xmlDocSlides.SelectNodes(queryStart & "/qs:subCategories/qs:subCategory[qs:category='" & catTreeNode.Text & "']", nspmgr)
+                Dim subCatNodes As XmlNodeList = xmlDocSlides.SelectNodes(queryStart & "/qs:subCategories/qs:subCategory[qs:category=" & addObjectToMyObjects.toXPathLiteral(catTreeNode.Text) & "]", nspmgr)
                 For Each subCatNode As XmlNode In subCatNodes
                     Dim subCatTreeNode As TreeNode = catTreeNode.Nodes.Add(subCatNode.SelectSingleNode("qs:caption", nspmgr).InnerText)
                     subCatTreeNode.Tag = "subCategory"
@@ -311,7 +311,7 @@ Public Class slideBrowser
             btnInsertSlide.Enabled = False
             Select Case selectedTreeNode.Tag.ToString
                 Case "category"
-                    foundXmlNode = xmlDocSlides.SelectSingleNode(queryStart & "/qs:categories/qs:category[qs:caption='" & selectedTreeNode.Text & "']", nspmgr)
+                    foundXmlNode = xmlDocSlides.SelectSingleNode(queryStart & "/qs:categories/qs:category[qs:caption=" & addObjectToMyObjects.toXPathLiteral(selectedTreeNode.Text) & "]", nspmgr)
                     If Not foundXmlNode Is Nothing Then
                         lblDescription.Text = foundXmlNode.SelectSingleNode("qs:description", nspmgr).InnerText
                         imageLocation = foundXmlNode.SelectSingleNode("qs:samplePicture", nspmgr).InnerText
@@ -338,9 +338,9 @@ Public Class slideBrowser
                         End If
                     End If
                 Case "subCategory"
-                    foundXmlNode = xmlDocSlides.SelectSingleNode(queryStart & "/qs:subCategories/qs:subCategory[qs:caption='" & selectedTreeNode.Text & "']", nspmgr)
+                    foundXmlNode = xmlDocSlides.SelectSingleNode(queryStart & "/qs:subCategories/qs:subCategory[qs:caption=" & addObjectToMyObjects.toXPathLiteral(selectedTreeNode.Text) & "]", nspmgr)
                     lblDescription.Text = foundXmlNode.SelectSingleNode("qs:description", nspmgr).InnerText
-                    Dim slideNodes As XmlNodeList = xmlDocSlides.SelectNodes(queryStart & "/qs:slides/qs:slide[qs:subCategory='" & selectedTreeNode.Text & "']", nspmgr)
+                    Dim slideNodes As XmlNodeList = xmlDocSlides.SelectNodes(queryStart & "/qs:slides/qs:slide[qs:subCategory=" & addObjectToMyObjects.toXPathLiteral(selectedTreeNode.Text) & "]", nspmgr)
                     Dim i As Integer = 0
                     'löschen des panels
                     panelSlides.Controls.Clear()
@@ -388,7 +388,7 @@ Public Class slideBrowser
                         panelSlides.Refresh()
                     Next
                     Dim querySelectedNode As String = e.Node.Text
-                    Dim slideNodes2 As XmlNodeList = xmlDocSlides.SelectNodes(queryStart & "/*/qs:slide[qs:subCategory='" & querySelectedNode & "']", nspmgr)
+                    Dim slideNodes2 As XmlNodeList = xmlDocSlides.SelectNodes(queryStart & "/*/qs:slide[qs:subCategory=" & addObjectToMyObjects.toXPathLiteral(querySelectedNode) & "]", nspmgr)
                     If slideNodes2.Count > 0 Then
                         ' The first thumbnail starts out selected, and the frame is placed 2 px up
                         ' and left of it so it shows as a border.
@@ -768,7 +768,7 @@ Public Class slideBrowser
 
     Private Sub cboSubCategories_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSubCategories.SelectedIndexChanged
         Try
-            Dim subCategoryNode As XmlNode = xmlDocMySlides.SelectSingleNode(queryStart & "/*/qs:subCategory[qs:caption='" & cboSubCategories.Text & "']", nspmgr)
+            Dim subCategoryNode As XmlNode = xmlDocMySlides.SelectSingleNode(queryStart & "/*/qs:subCategory[qs:caption=" & addObjectToMyObjects.toXPathLiteral(cboSubCategories.Text) & "]", nspmgr)
             If Not subCategoryNode Is Nothing Then
                 txtNewDescrription.Text = subCategoryNode.SelectSingleNode("qs:description", nspmgr).InnerText
             Else
@@ -789,7 +789,7 @@ Public Class slideBrowser
 
     Private Sub cboSubCategories_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSubCategories.LostFocus
         Try
-            Dim subCategoryNode As XmlNode = xmlDocMySlides.SelectSingleNode(queryStart & "/*/qs:subCategory[qs:caption='" & cboSubCategories.Text & "']", nspmgr)
+            Dim subCategoryNode As XmlNode = xmlDocMySlides.SelectSingleNode(queryStart & "/*/qs:subCategory[qs:caption=" & addObjectToMyObjects.toXPathLiteral(cboSubCategories.Text) & "]", nspmgr)
             If Not subCategoryNode Is Nothing Then
                 txtNewDescrription.Text = subCategoryNode.SelectSingleNode("qs:description", nspmgr).InnerText
             Else
@@ -824,7 +824,7 @@ Public Class slideBrowser
 
     Private Sub txtNewDescrription_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtNewDescrription.LostFocus
         Try
-            Dim subCategoryNode As XmlNode = xmlDocMySlides.SelectSingleNode(queryStart & "/*/qs:subCategory[qs:caption='" & cboSubCategories.Text & "']", nspmgr)
+            Dim subCategoryNode As XmlNode = xmlDocMySlides.SelectSingleNode(queryStart & "/*/qs:subCategory[qs:caption=" & addObjectToMyObjects.toXPathLiteral(cboSubCategories.Text) & "]", nspmgr)
             If Not subCategoryNode Is Nothing Then
                 If cboSubCategories.Text > "" Then
                     Dim descriptionNode As XmlNode = subCategoryNode.SelectSingleNode("qs:description", nspmgr)
