@@ -315,12 +315,12 @@ Partial Public Class agendaSlides
 
                     'aktuelle Zeit bestimmen
                     tmpTagString = Split(CStr(n.Tag), "&&&")
-                    ' In 12-hour mode both stored times go through ConvertDateTimeToCulture before
+                    ' In 12-hour mode both stored times go through ConvertTagTimeToDe before
                     ' the duration is read. The computed end goes through the same call before it
                     ' is stored.
                     If Me.rdo12h.Checked Then
-                        tmpTagString(0) = ConvertDateTimeToCulture(tmpTagString(0), "en", "de")
-                        tmpTagString(1) = ConvertDateTimeToCulture(tmpTagString(1), "en", "de")
+                        tmpTagString(0) = ConvertTagTimeToDe(tmpTagString(0))
+                        tmpTagString(1) = ConvertTagTimeToDe(tmpTagString(1))
                     End If
 
                     'Durchgangszeit bestimmen und Ende anpassen
@@ -331,7 +331,7 @@ Partial Public Class agendaSlides
                     ' plus duration, split into hours and minutes.
                     Me.tempEnd = Format((CInt(tmpTimeString(0)) * 60 + CInt(tmpTimeString(1)) + Me.tempDuration) \ 60, "00") & ":" & Format((CInt(tmpTimeString(1)) + Me.tempDuration) Mod 60, "00")
                     If Me.rdo12h.Checked Then
-                        Me.tempEnd = ConvertDateTimeToCulture(Me.tempEnd, "en", "de")
+                        Me.tempEnd = ConvertTagTimeToDe(Me.tempEnd)
                     End If
                     ' Tags carry five or six fields, and the rebuilt tag keeps the same count.
                     If tmpTagString.Count = 5 Then
@@ -356,8 +356,8 @@ Partial Public Class agendaSlides
                     'aktuelle Zeit bestimmen
                     tmpTagString = Split(CStr(n.Tag), "&&&")
                     If Me.rdo12h.Checked Then
-                        tmpTagString(0) = ConvertDateTimeToCulture(tmpTagString(0), "en", "de")
-                        tmpTagString(1) = ConvertDateTimeToCulture(tmpTagString(1), "en", "de")
+                        tmpTagString(0) = ConvertTagTimeToDe(tmpTagString(0))
+                        tmpTagString(1) = ConvertTagTimeToDe(tmpTagString(1))
                     End If
 
                     'Durchgangszeit bestimmen und Ende anpassen
@@ -369,7 +369,7 @@ Partial Public Class agendaSlides
                     tmpTimeString = Split(Me.tempStart, ":")
                     Me.tempEnd = Format((CInt(tmpTimeString(0)) * 60 + CInt(tmpTimeString(1)) + Me.tempDuration) \ 60, "00") & ":" & Format((CInt(tmpTimeString(1)) + Me.tempDuration) Mod 60, "00")
                     If Me.rdo12h.Checked Then
-                        Me.tempEnd = ConvertDateTimeToCulture(Me.tempEnd, "en", "de")
+                        Me.tempEnd = ConvertTagTimeToDe(Me.tempEnd)
                     End If
                     If tmpTagString.Count = 5 Then
                         n.Tag = Me.tempStart & "&&&" & Me.tempEnd & "&&&" _
