@@ -42,6 +42,7 @@ Public Class AgendaTests
     <Fact>
     Public Sub AgendaCreateThenUpdateKeepsUserSlides()
         Dim pres = Host.NewPresentation()
+        Dim open As Integer = Host.Session.Application.Presentations.Count
         WithDialog(Sub(d)
                        ' The sample has two items; a third of 45 minutes goes after them.
                        d.TreeView2.SelectedNode = d.TreeView2.Nodes(1)
@@ -73,11 +74,14 @@ Public Class AgendaTests
         Assert.Equal("Mine", pres.Slides(4).Shapes(1).TextFrame.TextRange.Text)
         Assert.Equal({"Review"}, Tagged(pres.Slides(5), "agendaItemMarker"))
         Assert.DoesNotContain(pres.Slides(2).SlideID, oldIds)
+        ' The template presentations opened on the way are closed again.
+        Assert.Equal(open, Host.Session.Application.Presentations.Count)
     End Sub
 
     <Fact>
     Public Sub OutlineCreateThenUpdate()
         Dim pres = Host.NewPresentation()
+        Dim open As Integer = Host.Session.Application.Presentations.Count
         WithDialog(Sub(d) Run(d, "btnCreateOutline_Click"))
         Assert.Equal(4, pres.Slides.Count)
         Assert.Equal({"Introduction", "Results"}, Tagged(pres.Slides(2), "outlineAktivItem"))
@@ -97,6 +101,7 @@ Public Class AgendaTests
         Assert.Equal({"Introduction", "Outcome"}, Tagged(pres.Slides(2), "outlineAktivItem"))
         Assert.Equal({"Outcome"}, Tagged(pres.Slides(3), "outlineNotAktivItem"))
         Assert.Equal({"Outcome"}, Tagged(pres.Slides(4), "outlineAktivItem"))
+        Assert.Equal(open, Host.Session.Application.Presentations.Count)
     End Sub
 
     <Fact>
@@ -140,6 +145,17 @@ Public Class AgendaTests
                        Run(d, "btnDeleteNodeAgenda_Click")
                        Assert.Equal({"09:00|09:30|Review|Team|Room 1"}, Items(d.TreeView2))
                        Assert.Equal("09:30", d.txtEnd.Text)
+                       ' In 12-hour mode an item that ends past midnight keeps its 24-hour end.
+                       Run(d, "btnNewNodeAgenda_Click")
+                       d.nudDuration.Value = 45
+                       d.rdo12h.Checked = True
+                       d.nudStart.Value = 23 * 60 + 30
+                       Assert.Equal({"23:30|24:00", "24:00|24:45"}, Items(d.TreeView2).Select(Function(i) String.Join("|", i.Split("|"c).Take(2))))
+                       For Each node As TreeNode In d.TreeView2.Nodes
+                           d.TreeView2.SelectedNode = node
+                           Run(d, "TreeView2_AfterSelect", d.TreeView2, New TreeViewEventArgs(node))
+                       Next
+                       Assert.Equal(45, d.nudDuration.Value)
                    End Sub)
         Assert.True(seen.Any(Function(s) s.Contains(FenneRix.My.Resources.msgTimeFormatting)), String.Join(vbLf, seen))
     End Sub

@@ -87,6 +87,10 @@ Public Class LicenceInfoTests
         Dim address As String = Nothing
         UpdateTo(newer, address)
         Assert.Matches("^http://127\.0\.0\.1:\d+/download/FenneRix-" & newer & "\.zip$", address)
+        ' A two-part version counts as build 0.
+        newer = own.Major & "." & (own.Minor + 1)
+        UpdateTo(newer, address)
+        Assert.EndsWith("/download/FenneRix-" & newer & ".zip", address)
         Dim seen As List(Of String) = UpdateTo(own.Major & "." & own.Minor & "." & own.Build, address)
         Assert.Null(address)
         Assert.Contains("FenneRix: " & FenneRix.My.Resources.msgNoUpdates, seen)

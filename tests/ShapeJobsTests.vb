@@ -135,9 +135,11 @@ Public Class ShapeJobsTests
         Dim slide As PowerPoint.Slide = Blank()
         Dim arrow = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRightArrow, 0, 0, 200, 50)
         Dim chevron = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeChevron, 0, 100, 50, 100)
-        slide.Shapes.Range({1, 2}).Select()
+        Dim striped = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeStripedRightArrow, 0, 200, 200, 50)
+        slide.Shapes.Range({1, 2, 3}).Select()
         Dim ribbon As FenneRix.ribbonQS2007 = Host.AddIn.myRibbon
         Dim angle As Double = CDbl(ribbon.angles(ribbon.counterForArrows)) * Math.PI / 360
+        Assert.Contains("(" & ribbon.angles(ribbon.counterForArrows) & " ", CStr(Host.Session.Get("adjustArrow", "getSupertip")))
         Dim asked As New List(Of String)
         Dim note As PowerPointStandIn.RibbonUI.InvalidatedEventHandler = Sub(id) asked.Add(id)
         AddHandler Host.Session.RibbonUI.Invalidated, note
@@ -145,6 +147,7 @@ Public Class ShapeJobsTests
         RemoveHandler Host.Session.RibbonUI.Invalidated, note
         Assert.Equal({"adjustArrow", "adjustArrowD"}, asked.ToArray())
         Assert.Equal(0.5 / Math.Tan(angle), arrow.Adjustments(2), 4)
+        Assert.Equal(0.5 / Math.Tan(angle), striped.Adjustments(2), 4)
         Assert.Equal(0.5F, arrow.Adjustments(1))
         Assert.Equal(100 / (2 * 50 * Math.Tan(angle)), chevron.Adjustments(1), 4)
         Assert.NotEqual(angle, CDbl(ribbon.angles(ribbon.counterForArrows)) * Math.PI / 360)

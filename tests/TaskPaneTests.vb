@@ -154,6 +154,8 @@ Public Class TaskPaneTests
         NewSlide()
         Assert.NotSame(second, Host.AddIn.ctpDuplicateShapes)
         Assert.True(Host.AddIn.ctpDuplicateShapes.Visible)
+        ' The panes it replaced are gone from the collection.
+        Assert.Single(Host.Session.Factory.TaskPanes.Panes.Where(Function(p) TypeOf p.Control Is taskPaneDuplicateObjects))
         Assert.True(Pressed("duplicateShapes"))
         Host.AddIn.ctpDuplicateShapes.Visible = False
         Assert.False(Pressed("duplicateShapes"))
