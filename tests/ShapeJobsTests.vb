@@ -135,9 +135,11 @@ Public Class ShapeJobsTests
         Dim slide As PowerPoint.Slide = Blank()
         Dim arrow = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRightArrow, 0, 0, 200, 50)
         Dim chevron = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeChevron, 0, 100, 50, 100)
-        slide.Shapes.Range({1, 2}).Select()
+        Dim striped = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeStripedRightArrow, 0, 200, 200, 50)
+        slide.Shapes.Range({1, 2, 3}).Select()
         Dim ribbon As FenneRix.ribbonQS2007 = Host.AddIn.myRibbon
         Dim angle As Double = CDbl(ribbon.angles(ribbon.counterForArrows)) * Math.PI / 360
+        Assert.Contains("(" & ribbon.angles(ribbon.counterForArrows) & " ", CStr(Host.Session.Get("adjustArrow", "getSupertip")))
         Dim asked As New List(Of String)
         Dim note As PowerPointStandIn.RibbonUI.InvalidatedEventHandler = Sub(id) asked.Add(id)
         AddHandler Host.Session.RibbonUI.Invalidated, note
@@ -145,6 +147,7 @@ Public Class ShapeJobsTests
         RemoveHandler Host.Session.RibbonUI.Invalidated, note
         Assert.Equal({"adjustArrow", "adjustArrowD"}, asked.ToArray())
         Assert.Equal(0.5 / Math.Tan(angle), arrow.Adjustments(2), 4)
+        Assert.Equal(0.5 / Math.Tan(angle), striped.Adjustments(2), 4)
         Assert.Equal(0.5F, arrow.Adjustments(1))
         Assert.Equal(100 / (2 * 50 * Math.Tan(angle)), chevron.Adjustments(1), 4)
         Assert.NotEqual(angle, CDbl(ribbon.angles(ribbon.counterForArrows)) * Math.PI / 360)
@@ -171,10 +174,10 @@ Public Class ShapeJobsTests
         box.TextFrame.TextRange.Text = "Erste Zeile" & vbCr & "zweite Zeile"
         Dim shape = slide.Shapes.AddShape(Office.MsoAutoShapeType.msoShapeRectangle, 0, 100, 200, 50)
         shape.TextFrame.TextRange.Text = "More text"
-        ' A text box and a rectangle together are of mixed type: neither is formatted.
+        ' A text box and a rectangle together are of mixed type: each is formatted by its own type.
         slide.Shapes.Range({box.Name, shape.Name}).Select()
         Host.Session.Click("textFormatter")
-        Assert.Equal({"Arial", "Arial"}, {box.TextFrame.TextRange.Font.Name, shape.TextFrame.TextRange.Font.Name})
+        Assert.Equal({"Verdana", "Verdana"}, {box.TextFrame.TextRange.Font.Name, shape.TextFrame.TextRange.Font.Name})
         ' Each paragraph but the last holds its paragraph mark, so the whole text takes one font.
         With box.TextFrame.TextRange.Font
             .Name = "Comic Sans MS" : .Size = 33 : .Bold = Office.MsoTriState.msoTrue
@@ -185,6 +188,7 @@ Public Class ShapeJobsTests
         Assert.Equal({"Verdana", "20", "5", "2", "3"}, {box.TextFrame.TextRange.Font.Name, CStr(box.TextFrame.TextRange.Font.Size), CStr(box.TextFrame.MarginLeft), CStr(box.TextFrame.MarginTop), CStr(box.TextFrame.VerticalAnchor)})
         Assert.Equal(style.Levels(1).ParagraphFormat.SpaceBefore, box.TextFrame.TextRange.ParagraphFormat.SpaceBefore)
         Assert.Equal(Office.MsoTriState.msoFalse, box.TextFrame.TextRange.Font.Bold)
+        shape.TextFrame.TextRange.Font.Name = "Arial"
         shape.TextFrame.TextRange.Characters(1, 4).Select()
         Host.Session.Click("textFormatterD")
         Assert.Equal("Verdana", shape.TextFrame.TextRange.Font.Name)
