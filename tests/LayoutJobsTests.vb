@@ -1,4 +1,4 @@
-''' <summary>Issue 4: new presentation, design, reset/clear jobs, title, subtitle, full, half and quarter pages.</summary>
+''' <summary>New presentation, design, reset/clear jobs, title, subtitle, full, half and quarter pages.</summary>
 Public Class LayoutJobsTests
     Private Const TitleAndContent As Integer = 4
     Private Const Blank As Integer = 14

@@ -1,6 +1,6 @@
 Imports Lang = Microsoft.Office.Core.MsoLanguageID
 
-''' <summary>Issue 5: special shapes, labels, guide lines, shape finder, harvey balls, dock, apply, adjust, text formatter, languages.</summary>
+''' <summary>Special shapes, labels, guide lines, shape finder, harvey balls, dock, apply, adjust, text formatter, languages.</summary>
 Public Class ShapeJobsTests
     Private Shared Function Blank() As PowerPoint.Slide
         Return LayoutJobsTests.SlideOn(14)
