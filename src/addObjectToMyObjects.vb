@@ -37,7 +37,7 @@ Public Class addObjectToMyObjects
         Return "concat('" & value.Replace("'", "', ""'"", '") & "')"
     End Function
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 
@@ -174,7 +174,7 @@ Public Class addObjectToMyObjects
                                 Dim objCategory As XmlNode = mXmlMyObjects.CreateNode(Xml.XmlNodeType.Element, "qs:category", mNameSpaceUri)
                                 ' The category is found by caption but recorded by its qs:name. A
                                 ' typed new caption is added to the catalogue by
-                                ' cbobCategories_LostFocus when focus leaves the box.
+                                ' cboCategories_LostFocus when focus leaves the box.
                                 Dim objCapt As XmlNode = mXmlMyObjects.SelectSingleNode(queryStart & "/qs:categories/qs:category[qs:caption=" & toXPathLiteral(cboCategories.Text.ToString) & "]", mNspmgr)
                                 objCategory.InnerText = objCapt.SelectSingleNode("qs:name", mNspmgr).InnerText
                                 newObject.AppendChild(objCategory)
@@ -245,7 +245,7 @@ Public Class addObjectToMyObjects
         End Try
     End Sub
 
-    Private Sub cbobCategories_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cboCategories.LostFocus
+    Private Sub cboCategories_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles cboCategories.LostFocus
         Try
             Dim objCapt As XmlNode = mXmlMyObjects.SelectSingleNode(queryStart & "/*/qs:category[qs:caption=" & toXPathLiteral(cboCategories.Text) & "]", mNspmgr)
             If Not objCapt Is Nothing Then
