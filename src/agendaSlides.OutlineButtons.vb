@@ -270,15 +270,15 @@ Partial Public Class agendaSlides
 
         Dim myPresentation As PowerPoint.Presentation = Globals.ThisAddIn.Application.ActivePresentation
 
-        Dim myShape As Microsoft.Office.Core.CustomXMLPart
+        Dim myPart As Microsoft.Office.Core.CustomXMLPart
         Dim myNode As Microsoft.Office.Core.CustomXMLNode
 
-        For Each myShape In myPresentation.CustomXMLParts
-            If myShape.NamespaceURI = My.Settings.outlineNamespaceUrn Then
-                myShape = myPresentation.CustomXMLParts(My.Settings.outlineNamespaceUrn)
+        For Each myPart In myPresentation.CustomXMLParts
+            If myPart.NamespaceURI = My.Settings.outlineNamespaceUrn Then
+                myPart = myPresentation.CustomXMLParts(My.Settings.outlineNamespaceUrn)
                 ' The qs prefix has to be registered before the XPath below can resolve it.
-                myShape.NamespaceManager.AddNamespace("qs", My.Settings.outlineNamespaceUrn)
-                myNodeList = myShape.SelectNodes("*/qs:slides/qs:slide")
+                myPart.NamespaceManager.AddNamespace("qs", My.Settings.outlineNamespaceUrn)
+                myNodeList = myPart.SelectNodes("*/qs:slides/qs:slide")
                 For Each myNode In myNodeList
                     ' Office collections are 1-based, so this is the first attribute. Its text
                     ' must convert to an Integer, or the loop throws.
