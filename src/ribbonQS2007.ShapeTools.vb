@@ -199,7 +199,7 @@ Partial Public Class ribbonQS2007
                         Dim h = myShape.Height
 
                         Select Case myShape.AutoShapeType
-                            Case MsoAutoShapeType.msoShapeRightArrow, MsoAutoShapeType.msoShapeLeftArrow, MsoAutoShapeType.msoShapeStripedRightArrow, MsoAutoShapeType.msoShapeNotchedRightArrow
+                            Case MsoAutoShapeType.msoShapeRightArrow, MsoAutoShapeType.msoShapeLeftArrow, MsoAutoShapeType.msoShapeStripedRightArrow, MsoAutoShapeType.msoShapeNotchedRightArrow, MsoAutoShapeType.msoShapeLeftRightArrow
                                 If w > h Then
                                     ' angles entries are strings converted to numbers, and angle *
                                     ' PI / 360 is half the angle in radians. The value is 0.5 /
@@ -212,25 +212,13 @@ Partial Public Class ribbonQS2007
                                     ' give 100 / (2 * 50 * 1) = 1.0.
                                     myShape.Adjustments.Item(2) = h / (2 * w * Math.Tan(CInt(angles(counterForArrows)) * Math.PI / 360.0))
                                 End If
-                            Case MsoAutoShapeType.msoShapeLeftRightArrow
-                                If w > h Then
-                                    myShape.Adjustments.Item(2) = 0.5 / Math.Tan(angles(counterForArrows) * Math.PI / 360.0)
-                                Else
-                                    myShape.Adjustments.Item(2) = h / (2 * w * Math.Tan(CInt(angles(counterForArrows)) * Math.PI / 360.0))
-                                End If
-                            Case MsoAutoShapeType.msoShapeUpArrow, MsoAutoShapeType.msoShapeDownArrow
+                            Case MsoAutoShapeType.msoShapeUpArrow, MsoAutoShapeType.msoShapeDownArrow, MsoAutoShapeType.msoShapeUpDownArrow
                                 If w < h Then
                                     myShape.Adjustments.Item(2) = 0.5 / Math.Tan(angles(counterForArrows) * Math.PI / 360.0)
                                 Else
                                     ' This is the vertical counterpart of the scaling used for
                                     ' left and right arrows, with the ratio w / h. For example, w
                                     ' = 100, h = 50 and angle 90 give 1.0.
-                                    myShape.Adjustments.Item(2) = w / (2 * h * Math.Tan(CInt(angles(counterForArrows)) * Math.PI / 360.0))
-                                End If
-                            Case MsoAutoShapeType.msoShapeUpDownArrow
-                                If w < h Then
-                                    myShape.Adjustments.Item(2) = 0.5 / Math.Tan(angles(counterForArrows) * Math.PI / 360.0)
-                                Else
                                     myShape.Adjustments.Item(2) = w / (2 * h * Math.Tan(CInt(angles(counterForArrows)) * Math.PI / 360.0))
                                 End If
                             Case MsoAutoShapeType.msoShapePentagon, MsoAutoShapeType.msoShapeChevron
