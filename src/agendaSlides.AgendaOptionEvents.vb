@@ -57,16 +57,15 @@ Partial Public Class agendaSlides
     End Sub
 
     Private Sub txtStart_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtStart.LostFocus
-        ' The selected node is tinted as edited; with no selection this line throws before any
-        ' validation.
-        Me.TreeView2.SelectedNode.BackColor = Color.LightSteelBlue
+        ' The selected node, if any, is tinted as edited.
+        If Me.TreeView2.SelectedNode IsNot Nothing Then Me.TreeView2.SelectedNode.BackColor = Color.LightSteelBlue
 
         Dim cnt_start As Int64 = Convert.ToInt64(Me.nudStart.Value)
         Dim cnt_duration As Int64 = Convert.ToInt64(Me.nudDuration.Value) 'Endzeit ändert sich bei Änderung von Anfang um Differenz, Länge bleibt gleich
 
         ' IsMatch returns a Boolean, so comparing it with Nothing tests for False. This branch
-        ' runs when the text has no hh:mm part with hour 00-23 and minute 00-59.
-        If Regex.IsMatch(Me.txtStart.Text, "(0[0-9]|1[0-9]|2[0-3]):([0-5][0-9])") = Nothing Then
+        ' runs when the text is not exactly hh:mm with hour 00-23 and minute 00-59.
+        If Regex.IsMatch(Me.txtStart.Text, "^(0[0-9]|1[0-9]|2[0-3]):([0-5][0-9])$") = Nothing Then
             MsgBox(My.Resources.msgTimeFormatting)
             Me.txtStart.Focus()
             Me.txtStart.Select(0, Me.txtStart.TextLength)
@@ -143,10 +142,10 @@ Partial Public Class agendaSlides
         Dim cnt_duration As Int64 = Convert.ToInt64(Me.nudStart.Value)
         Dim liHourDuration As Integer = 0, liMinDuration As Integer = 0, liHourStart As Integer = 0, liMinStart As Integer = 0, liStart As Integer = 0
 
-        Me.TreeView2.SelectedNode.BackColor = Color.LightSteelBlue
+        If Me.TreeView2.SelectedNode IsNot Nothing Then Me.TreeView2.SelectedNode.BackColor = Color.LightSteelBlue
 
         ' Durations also accept 24:00, which nudDuration stores as 24 * 60 + 0 = 1440 minutes.
-        If Regex.IsMatch(Me.txtDuration.Text, "((0[0-9]|1[0-9]|2[0-3]):([0-5][0-9]))|(24:00)") = Nothing Then
+        If Regex.IsMatch(Me.txtDuration.Text, "^(((0[0-9]|1[0-9]|2[0-3]):([0-5][0-9]))|(24:00))$") = Nothing Then
             MsgBox("Bitte geben Sie in diesem Format ""hh:mm"" ein!")
             Me.txtDuration.Focus()
             Me.txtDuration.Select(0, Me.txtDuration.TextLength)
@@ -161,9 +160,10 @@ Partial Public Class agendaSlides
 
     ''' <summary>
     ''' TextChanged fires on every keystroke, so the tag and node text are rewritten each time. With
-    ''' no selected node the first line throws.
+    ''' no selected node there is no tag to rewrite.
     ''' </summary>
     Private Sub txtTheme_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTheme.TextChanged
+        If Me.TreeView2.SelectedNode Is Nothing Then Exit Sub
         Me.TreeView2.SelectedNode.BackColor = Color.LightSteelBlue
 
         'Tag des Nodes erstellen, Start&&&Ende&&&Thema&&&Verantwortlicher&&&Ort
@@ -188,6 +188,7 @@ Partial Public Class agendaSlides
     End Sub
 
     Private Sub txtResponsible_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtResponsible.TextChanged
+        If Me.TreeView2.SelectedNode Is Nothing Then Exit Sub
         Me.TreeView2.SelectedNode.BackColor = Color.LightSteelBlue
 
         'Tag des Nodes erstellen, Start&&&Ende&&&Thema&&&Verantwortlicher&&&Ort
@@ -208,6 +209,7 @@ Partial Public Class agendaSlides
     End Sub
 
     Private Sub txtLocation_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLocation.TextChanged
+        If Me.TreeView2.SelectedNode Is Nothing Then Exit Sub
         Me.TreeView2.SelectedNode.BackColor = Color.LightSteelBlue
         'Tag des Nodes erstellen, Start&&&Ende&&&Thema&&&Verantwortlicher&&&Ort
         Dim TagString = Split(CStr(Me.TreeView2.SelectedNode.Tag), "&&&")

@@ -132,12 +132,24 @@ Public Class AgendaTests
         Host.NewPresentation()
         Dim seen As List(Of String) = Nothing
         WithDialog(Sub(d)
-                       ' A start time that is not hh:mm gets the add-in's own message (a nested dialog,
-                       ' so it needs its own answer).
+                       ' With no item selected, a start and a length are taken and typing a topic changes no item.
+                       d.TreeView2.SelectedNode = Nothing
+                       d.txtStart.Text = "09:30"
+                       Run(d, "txtStart_LostFocus")
+                       Assert.Equal(570, d.nudStart.Value)
+                       d.txtDuration.Text = "00:30"
+                       Run(d, "txtDuration_LostFocus")
+                       d.txtTheme.Text = "None"
+                       ' A start or length that is not exactly hh:mm gets the add-in's own message (a
+                       ' nested dialog, so it needs its own answer).
                        d.TreeView2.SelectedNode = d.TreeView2.Nodes(0)
-                       d.txtStart.Text = "9.30"
                        Using inner As New DialogAnswer(DialogResult.OK)
-                           Run(d, "txtStart_LostFocus")
+                           For Each start In {"9.30", "109:30"}
+                               d.txtStart.Text = start
+                               Run(d, "txtStart_LostFocus")
+                           Next
+                           d.txtDuration.Text = "x01:15"
+                           Run(d, "txtDuration_LostFocus")
                            seen = inner.Seen
                        End Using
                        d.txtStart.Text = "09:00"
@@ -157,6 +169,7 @@ Public Class AgendaTests
                        Next
                        Assert.Equal(45, d.nudDuration.Value)
                    End Sub)
-        Assert.True(seen.Any(Function(s) s.Contains(FenneRix.My.Resources.msgTimeFormatting)), String.Join(vbLf, seen))
+        Assert.True(seen.Where(Function(s) s.Contains(FenneRix.My.Resources.msgTimeFormatting)).Count() = 2, String.Join(vbLf, seen))
+        Assert.True(seen.Any(Function(s) s.Contains("""hh:mm""")), String.Join(vbLf, seen))
     End Sub
 End Class
